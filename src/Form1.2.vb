@@ -1,0 +1,31 @@
+Imports System
+Imports System.Data.OleDb
+Imports Microsoft.Win32
+
+Imports food_management.Form1
+Imports food_management.module1
+Imports food_management.frmPrepFood
+Imports food_management.WorksheetM
+Imports food_management.FormulaDesc
+
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+#Region " Windows Form Designer generated code "
+
+    ''' <summary>
+    ''' Windows Forms needs a single-threaded apartment for clipboard, drag-and-drop and the common
+    ''' dialogs. Without this attribute those calls fail at run time.
+    ''' </summary>
+    <STAThread()> _
+    Public Shared Sub Main()
+        ' My.Forms.Form1 creates the default instance on first access. Run shows it and handles
+        ' messages until that form closes, and then Main returns and the program ends.
+        Application.Run(My.Forms.Form1)
+    End Sub
+    Public Shared Sub Send(ByVal keys As String)
+
+    End Sub
+#End Region
+
+End Class

@@ -43,9 +43,9 @@ Partial Public Class Form1
 
         ' Refilled with the four column headings on every click so repeated clicks do not pile
         ' them up.
-        totalnutrition.Clear()
+        al.Clear()
         For i = 0 To HorMainArr.GetUpperBound(0)
-            totalnutrition.Add(HorMainArr(i))
+            al.Add(HorMainArr(i))
         Next
         dsNutritionsRDA = CreateDataSet()
 

@@ -24,6 +24,7 @@ Partial Public Class Form1
         Application.Run(My.Forms.Form1)
     End Sub
     Public Shared Sub Send(ByVal keys As String)
+        SendKeys.Send(keys)
 
     End Sub
 #End Region

@@ -1,0 +1,73 @@
+Imports System.Collections.Generic
+Imports System.IO
+Imports System.Reflection
+Imports Mono.Data.Sqlite
+Imports food_management
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Opens the main window on a fresh database made from the shipped schema, answers the message
+''' boxes it shows, and raises the key and cell events that a user's input would.
+''' </summary>
+Module Ui
+    Public Messages As New List(Of String)
+    Public Answer As DialogResult = DialogResult.OK
+    Private WithEvents boxes As Timer
+
+    Public Function Open() As Form1
+        Dim db As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".mdb")
+        Run(db, File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "food_recipe.sql")))
+        Dim form As New Form1
+        GetType(Form1).GetField("DBNameA", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(form, db)
+        Messages.Clear()
+        Answer = DialogResult.OK
+        boxes = New Timer With {.Interval = 100, .Enabled = True}
+        form.Show()
+        Application.DoEvents()
+        Return form
+    End Function
+
+    Private Sub boxes_Tick(sender As Object, e As EventArgs) Handles boxes.Tick
+        For Each f As Form In Application.OpenForms
+            If f.GetType().Name = "MessageBoxForm" Then
+                Messages.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)))
+                f.DialogResult = Answer
+                Exit For
+            End If
+        Next
+    End Sub
+
+    Public Sub Run(db As String, sql As String)
+        Using conn As New SqliteConnection("Data Source=" & db)
+            conn.Open()
+            Using cmd As New SqliteCommand(sql, conn)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    Public Function Query(form As Form1, sql As String) As List(Of Object())
+        Dim rows As New List(Of Object())
+        Using conn As New SqliteConnection("Data Source=" & Db(form))
+            conn.Open()
+            Using cmd As New SqliteCommand(sql, conn), r As SqliteDataReader = cmd.ExecuteReader()
+                While r.Read()
+                    Dim row(r.FieldCount - 1) As Object
+                    r.GetValues(row)
+                    rows.Add(row)
+                End While
+            End Using
+        End Using
+        Return rows
+    End Function
+
+    Public Function Db(form As Form1) As String
+        Return CStr(GetType(Form1).GetField("DBNameA", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(form))
+    End Function
+
+    ''' <summary>Raises the KeyPress event of a control as typing ch into it does.</summary>
+    Public Sub Press(control As Control, ch As Char)
+        GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(control, {New KeyPressEventArgs(ch)})
+    End Sub
+End Module

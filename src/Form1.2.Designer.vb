@@ -561,6 +561,7 @@ Partial Class Form1
         '
         'DataGridView2
         '
+        Me.DataGridView2.AllowUserToAddRows = False
         Me.DataGridView2.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         DataGridViewCellStyle29.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle29.BackColor = System.Drawing.SystemColors.Window
@@ -599,6 +600,7 @@ Partial Class Form1
         '
         'DataGridView5
         '
+        Me.DataGridView5.AllowUserToAddRows = False
         Me.DataGridView5.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle1.BackColor = System.Drawing.SystemColors.Window
@@ -674,6 +676,7 @@ Partial Class Form1
         '
         'DataGridView1
         '
+        Me.DataGridView1.AllowUserToAddRows = False
         Me.DataGridView1.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.DataGridView1.Location = New System.Drawing.Point(3, 32)
         Me.DataGridView1.Name = "DataGridView1"
@@ -1995,6 +1998,7 @@ Partial Class Form1
         '
         'DataGridView4
         '
+        Me.DataGridView4.AllowUserToAddRows = False
         Me.DataGridView4.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.DataGridView4.Location = New System.Drawing.Point(495, 182)
         Me.DataGridView4.Name = "DataGridView4"

@@ -39,7 +39,7 @@ Module Ui
     End Sub
 
     Public Sub Run(db As String, sql As String)
-        Using conn As New SqliteConnection("Data Source=" & db)
+        Using conn As New SqliteConnection("Data Source=" & db & ";Journal Mode=WAL")
             conn.Open()
             Using cmd As New SqliteCommand(sql, conn)
                 cmd.ExecuteNonQuery()
@@ -49,7 +49,7 @@ Module Ui
 
     Public Function Query(form As Form1, sql As String) As List(Of Object())
         Dim rows As New List(Of Object())
-        Using conn As New SqliteConnection("Data Source=" & Db(form))
+        Using conn As New SqliteConnection("Data Source=" & Db(form) & ";Journal Mode=WAL")
             conn.Open()
             Using cmd As New SqliteCommand(sql, conn), r As SqliteDataReader = cmd.ExecuteReader()
                 While r.Read()
@@ -66,8 +66,36 @@ Module Ui
         Return CStr(GetType(Form1).GetField("DBNameA", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(form))
     End Function
 
+    ''' <summary>Brings a tab forward, so that its buttons take clicks.</summary>
+    Public Sub Tab(form As Form1, index As Integer)
+        form.TabControl1.SelectedIndex = index
+        Application.DoEvents()
+    End Sub
+
     ''' <summary>Raises the KeyPress event of a control as typing ch into it does.</summary>
     Public Sub Press(control As Control, ch As Char)
         GetType(Control).GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(control, {New KeyPressEventArgs(ch)})
+    End Sub
+End Module
+
+''' <summary>Types recipes into the recipe-entry tab as a user does.</summary>
+Module Entry
+    Public Function Field(form As Form1, name As String) As Control
+        Return form.Controls.Find(name, True)(0)
+    End Function
+
+    ''' <summary>Fills the header and one row per "food:grams" pair, then saves.</summary>
+    Public Sub Save(form As Form1, name As String, persons As Integer, type As String, ParamArray rows As String())
+        Ui.Tab(form, 2)
+        form.txtFormula1.Text = name
+        form.TxtNPerson.Text = persons.ToString()
+        form.txtFSource.Text = "โรงเรียนทดสอบ"
+        form.cmbFoodTypeE.Text = type
+        For i As Integer = 0 To rows.Length - 1
+            Dim part() As String = rows(i).Split(":"c)
+            CType(Field(form, "cmbF" & (i + 1)), ComboBox).SelectedItem = part(0)
+            Field(form, "txtamntO" & (i + 1)).Text = part(1)
+        Next
+        form.btnFEntrySave.PerformClick()
     End Sub
 End Module

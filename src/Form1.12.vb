@@ -138,9 +138,9 @@ Partial Public Class Form1
             pAmount2 = pAmount * PersonT / PersonCodeForRecipe
             TotalqAmount = TotalqAmount + Rowexcel0Amount
             PurchaseAmount = GetBuyRatio(pUnit, 0, 1)
-            ' Purchased weight is the eaten weight raised by the first GetBuyRatio value. For
-            ' example, 0.25 turns 500 g eaten into 625 g bought.
-            BuyAmount = Rowexcel0Amount * (1 + PurchaseAmount(0))
+            ' Purchased weight is the eaten weight divided by the edible percentage, the first
+            ' GetBuyRatio value. For example, 80 turns 500 g eaten into 625 g bought.
+            BuyAmount = Rowexcel0Amount / (PurchaseAmount(0) / 100)
             TotalPrice = TotalPrice + PurchaseAmount(2)
             ' The third GetBuyRatio value is added to TotalPrice and shown as "price/unit"
             ' together with the second value.
@@ -325,23 +325,23 @@ Partial Public Class Form1
             s = s & vbCrLf
         End If
 
-        ' This blank separator row and the header row after it use columns not listed in arrayc,
-        ' so excelTable must also define "จำนวนที่ใช้" and "น้ำหนักเป็นกรัม".
+        ' This blank separator row and the header row after it reuse the arrayc columns
+        ' "ปริมาณที่ใช้กิน" and "น้ำหนักที่กินเป็นกรัม".
         Rowexcel0 = dt.Tables("excelTable").NewRow()
 
         Rowexcel0.Item("ชื่อวัตถุดิบ") = ""
-        Rowexcel0.Item("จำนวนที่ใช้") = ""
+        Rowexcel0.Item("ปริมาณที่ใช้กิน") = ""
         Rowexcel0.Item("หน่วยนับทั่วไป") = ""
-        Rowexcel0.Item("น้ำหนักเป็นกรัม") = ""
+        Rowexcel0.Item("น้ำหนักที่กินเป็นกรัม") = ""
         dt.Tables("excelTable").Rows.Add(Rowexcel0)
 
 
         Rowexcel00 = dt.Tables("excelTable").NewRow()
 
         Rowexcel00.Item("ชื่อวัตถุดิบ") = "ชื่อสารอาหาร"
-        Rowexcel00.Item("จำนวนที่ใช้") = "ปริมาณที่ได้รับ"
+        Rowexcel00.Item("ปริมาณที่ใช้กิน") = "ปริมาณที่ได้รับ"
         Rowexcel00.Item("หน่วยนับทั่วไป") = "คะแนน"
-        Rowexcel00.Item("น้ำหนักเป็นกรัม") = ""
+        Rowexcel00.Item("น้ำหนักที่กินเป็นกรัม") = ""
         dt.Tables("excelTable").Rows.Add(Rowexcel00)
 
         '  B u i l d   G r i d v i e w    V e r t i c a l 
@@ -355,9 +355,9 @@ Partial Public Class Form1
             word = line(0).Trim
             RowNutrient = dt.Tables("excelTable").NewRow()
             RowNutrient.Item("ชื่อวัตถุดิบ") = word
-            RowNutrient.Item("จำนวนที่ใช้") = CStr(line(1))
+            RowNutrient.Item("ปริมาณที่ใช้กิน") = CStr(line(1))
             RowNutrient.Item("หน่วยนับทั่วไป") = CStr(line(2))
-            RowNutrient.Item("น้ำหนักเป็นกรัม") = ""
+            RowNutrient.Item("น้ำหนักที่กินเป็นกรัม") = ""
             dt.Tables("excelTable").Rows.Add(RowNutrient)
         Next j
 

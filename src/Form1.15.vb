@@ -278,7 +278,7 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Writes unit, price, amount and a derived gram value from each DataGridView6 row back to
-    ''' Rihes_food.
+    ''' Syvitor_food.
     ''' </summary>
     Private Sub btnUpdatePrice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdatePrice.Click
 
@@ -334,7 +334,8 @@ Partial Public Class Form1
                     Case "กิโลกรัม"
                         Select Case strnotBu
                             Case "ขีด"
-                                unitd = unb * amountGram / (unab * 10)
+                                ' 1 kg is 10 ขีด; e.g. unb 100, unab 1 and 2 entered give 2000.
+                                unitd = unb * (amountGram * 10) / unab
                             Case "กรัม"
                                 ' The entered amount is scaled by 1000 first; e.g. unb 100, unab
                                 ' 50 and 2 entered give 4000.
@@ -361,7 +362,7 @@ Partial Public Class Form1
 
                 ' OLE DB binds ? placeholders by position, not by parameter name, so the Add calls
                 ' must follow the order unit, uprice, uamount, ugram, ID.
-                strSql = "update Rihes_food set unit=?,uprice=?,uamount=?,ugram=? where ID=?"
+                strSql = "update Syvitor_food set unit=?,uprice=?,uamount=?,ugram=? where ID=?"
                 objCmdSql = New OleDbCommand(strSql, objCnAccess)
                 objCmdSql.Parameters.Add(New OleDbParameter("Unit", unit))
                 objCmdSql.Parameters.Add(New OleDbParameter("Price", unapri))

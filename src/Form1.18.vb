@@ -136,6 +136,15 @@ Partial Public Class Form1
         DataGridView5.DataSource = mydset.Tables("excelTable")
     End Sub
 
+    ''' <summary>
+    ''' The days from Date1 to Date2 (yyyy-MM-dd), both counted, less the weekend days: the
+    ''' TotalDays that DisplayMeanNutrient divides by.
+    ''' </summary>
+    Public Function CountWeekDays(ByVal Date1 As String, ByVal Date2 As String) As Integer
+        Dim enUS As New System.Globalization.CultureInfo("en-US")
+        Return DateDiff(DateInterval.Day, Date.Parse(Date1, enUS), Date.Parse(Date2, enUS)) + 1 - CountWeekEnd(Date1, Date2)
+    End Function
+
     Public Function CountWeekEnd(ByVal Date1 As String, ByVal Date2 As String) As Integer 'Count weekends
         Dim d1, d2, d3 As DateTime
         Dim nweekend As Integer

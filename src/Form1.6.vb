@@ -220,6 +220,7 @@ Partial Public Class Form1
         DataGridView1.DataSource = dsRecipeCode.Tables("excelTable")
 
         DBConn.Close()
+        DisplayMeanNutrient(strStartDate, strEndDate, CountWeekDays(strStartDate, strEndDate))
     End Sub
 
     ''' <summary>

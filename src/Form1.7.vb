@@ -240,6 +240,7 @@ Partial Public Class Form1
         DataGridView1.DataSource = Nothing
         DataGridView1.DataSource = ds.Tables("excelTable")
         dataConn.Close()
+        DisplayMeanNutrient(GetBCDate(StartDate), GetBCDate(StopDate), CountWeekDays(GetBCDate(StartDate), GetBCDate(StopDate)))
     End Sub
     Private Sub btnWkDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWkDelete.Click
         If DataGridView1.DataSource Is Nothing Then

@@ -98,4 +98,32 @@ Module Entry
         Next
         form.btnFEntrySave.PerformClick()
     End Sub
+
+    ''' <summary>Lists every recipe on the calculate tab, which also fills the four dish lists.</summary>
+    Public Sub List(form As Form1)
+        Ui.Tab(form, 0)
+        form.txtSelect.Text = "*"
+        form.btnFoodListing.PerformClick()
+    End Sub
+
+    ''' <summary>Ticks exactly the named dishes on the evaluation tab, as clicks on the lists do.</summary>
+    Public Sub Tick(form As Form1, ParamArray dishes As String())
+        Ui.Tab(form, 1)
+        For Each list As CheckedListBox In {form.chkLBMainDish, form.chkLBDesert, form.chkLBFruit, form.chkLBDrink}
+            For i As Integer = 0 To list.Items.Count - 1
+                If list.GetItemChecked(i) <> dishes.Contains(CStr(list.Items(i))) Then
+                    list.SetItemChecked(i, Not list.GetItemChecked(i))
+                    list.SelectedIndex = -1
+                    list.SelectedIndex = i
+                End If
+            Next
+        Next
+    End Sub
+
+    ''' <summary>Saves the named dishes as the menu of a day.</summary>
+    Public Sub Menu(form As Form1, day As Date, ParamArray dishes As String())
+        Tick(form, dishes)
+        form.DateTimePicker1.Value = day
+        form.btnWkSave.PerformClick()
+    End Sub
 End Module

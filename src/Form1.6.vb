@@ -554,9 +554,9 @@ Partial Public Class Form1
                 Case 2
                     strOrderBy = "Fat desc,recipe_name"
                 Case 3
-                    strOrderBy = "Cal desc,recipe_name"
+                    strOrderBy = "Fiber desc,recipe_name"
                 Case 4
-                    strOrderBy = "Ash desc,recipe_name"
+                    strOrderBy = "VitA desc,recipe_name"
                 Case 5
                     strOrderBy = "B1 desc,recipe_name"
                 Case 6

@@ -127,3 +127,11 @@ Module Entry
         form.btnWkSave.PerformClick()
     End Sub
 End Module
+
+''' <summary>Reads the newest workbook that the Excel stand-in wrote, one array of cells a row.</summary>
+Module Exported
+    Public Function Rows() As String()()
+        Dim newest = New IO.DirectoryInfo(IO.Path.GetTempPath()).GetFiles("Book*.txt").OrderBy(Function(f) f.LastWriteTimeUtc).Last()
+        Return IO.File.ReadAllLines(newest.FullName).Select(Function(l) l.Split(ControlChars.Tab)).ToArray()
+    End Function
+End Module

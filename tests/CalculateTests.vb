@@ -19,13 +19,6 @@ Public Class CalculateTests
         Return form
     End Function
 
-    Private Shared Sub Pick(form As Form1, recipe As String)
-        Dim row As Integer = Array.IndexOf(Names(form.DataGridView1), recipe)
-        form.DataGridView1.CurrentCell = form.DataGridView1.Rows(row).Cells(0)
-        GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
-            Invoke(form.DataGridView1, {New DataGridViewCellEventArgs(0, row)})
-    End Sub
-
     <Fact>
     Public Sub ListingFillsTheGridAndTheFourDishListsByNameAndType()
         Dim form As Form1 = WithRecipes()
@@ -52,7 +45,7 @@ Public Class CalculateTests
 
         form = WithRecipes()
         form.txtPAmount.Text = "8"
-        Pick(form, "ไข่ตุ๋น")
+        Entry.Pick(form, "ไข่ตุ๋น")
         ' 400 g / 0.88 = 454.5 g of egg at 60 g each: 7 3/4 eggs at 4 baht; 200 g of pork at 140 baht/kg.
         Assert.Equal({"ไข่ไก่", "7 3/4 ฟอง", "400 กรัม", "31.00", "4 บาท/ฟอง"}, Cells(form.DataGridView2, 0))
         Assert.Equal({"เนื้อหมู", "200 กรัม", "200 กรัม", "28.00", "140 บาท/กิโลกรัม"}, Cells(form.DataGridView2, 1))
@@ -86,7 +79,7 @@ Public Class CalculateTests
     Public Sub UpdatePriceWritesTheGridBackToTheFoodTable()
         Dim form As Form1 = WithRecipes()
         form.txtPAmount.Text = "4"
-        Pick(form, "กุ้งผัดผัก")
+        Entry.Pick(form, "กุ้งผัดผัก")
         Dim grid = form.DataGridView6
         Assert.Equal({"5", "กุ้งขาว", "35", "1", "ขีด"}, Cells(grid, 0))
         ' Shrimp kept per ขีด is now bought at 320 baht for 1 กิโลกรัม, that is 1000 g.

@@ -16,9 +16,7 @@ Public Class ExportTests
         Dim form As Form1 = WithMenu()
         Ui.Tab(form, 0)
         form.txtPAmount.Text = "8"
-        form.DataGridView1.CurrentCell = form.DataGridView1.Rows(1).Cells(0)
-        GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
-            Invoke(form.DataGridView1, {New DataGridViewCellEventArgs(0, 1)})
+        Entry.Pick(form, "ไข่ตุ๋น")
         form.btnSaveMark.PerformClick()
         Dim sheet = Exported.Rows()
         Assert.EndsWith("ไข่ตุ๋น สำหรับนักเรียน 8 คน", sheet(0)(0))

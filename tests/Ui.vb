@@ -106,6 +106,14 @@ Module Entry
         form.btnFoodListing.PerformClick()
     End Sub
 
+    '''<summary>Clicks a recipe's name in the list on the calculate tab.</summary>
+    Public Sub Pick(form As Form1, recipe As String)
+        Dim row As Integer = form.DataGridView1.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = recipe).Index
+        form.DataGridView1.CurrentCell = form.DataGridView1.Rows(row).Cells(0)
+        GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).
+            Invoke(form.DataGridView1, {New DataGridViewCellEventArgs(0, row)})
+    End Sub
+
     ''' <summary>Ticks exactly the named dishes on the evaluation tab, as clicks on the lists do.</summary>
     Public Sub Tick(form As Form1, ParamArray dishes As String())
         Ui.Tab(form, 1)

@@ -5,22 +5,32 @@ Public Class HelpAndExitTests
     <Fact>
     Public Sub HelpItemsOpenTheirFilesBesideTheExecutable()
         Dim form As Form1 = Ui.Open()
-        ' The program's folder, as DBNameP holds it, and no viewer, so nothing opens during the test.
+        ' The program's folder, as DBNameP holds it.
         Dim field = GetType(Form1).GetField("DBNameP", BindingFlags.Instance Or BindingFlags.NonPublic)
         field.SetValue(form, AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "\")
+        ' An xdg-open first on PATH that writes down the file it is given, so no viewer opens.
+        Dim bin As String = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString("N"))
+        Dim opened As String = IO.Path.Combine(bin, "opened")
+        IO.Directory.CreateDirectory(bin)
+        IO.File.WriteAllText(IO.Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> " & opened & vbLf)
+        Shell("chmod +x " & IO.Path.Combine(bin, "xdg-open"), AppWinStyle.Hide, True)
         Dim path As String = Environment.GetEnvironmentVariable("PATH")
-        Environment.SetEnvironmentVariable("PATH", "")
-        Dim opened As New List(Of String)
-        For Each item As MenuItem In {form.mnuHowtoUseShort, form.mnuFoodPrebManual}
-            Try
-                item.PerformClick()
-            Catch ex As ComponentModel.Win32Exception
-            End Try
-            opened.Add(CStr(GetType(Form1).GetField("FileName", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(form)))
+        Environment.SetEnvironmentVariable("PATH", bin & ":" & path)
+        Dim items As MenuItem() = {form.mnuHowtoUseShort, form.mnuFoodPrebManual}
+        For i As Integer = 1 To items.Length
+            items(i - 1).PerformClick()
+            Dim waited As Integer = 0
+            While (Not IO.File.Exists(opened) OrElse IO.File.ReadAllLines(opened).Length < i) AndAlso waited < 100
+                Threading.Thread.Sleep(100)
+                waited += 1
+            End While
         Next
         Environment.SetEnvironmentVariable("PATH", path)
-        Assert.Equal({"school_lunch_management_system.chm", "schoollunchmanagementsuggest.chm"}, opened.Select(Function(f) IO.Path.GetFileName(f)))
-        Assert.All(opened, Sub(f) Assert.True(IO.File.Exists(f), f))
+        Application.DoEvents()
+        Assert.True(form.Visible)
+        Dim files As String() = IO.File.ReadAllLines(opened)
+        Assert.Equal({"school_lunch_management_system.chm", "schoollunchmanagementsuggest.chm"}, files.Select(Function(f) IO.Path.GetFileName(f)))
+        Assert.All(files, Sub(f) Assert.True(IO.File.Exists(f), f))
         form.Close()
     End Sub
 

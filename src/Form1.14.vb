@@ -53,9 +53,9 @@ Partial Public Class Form1
         Next
 
         '=== เรียกใช้ฐานเท่ากับ 100 บาท
-        FirstFieldsShort = New String() {"recipe_name", "Cal", "Prot", "Fat", "Fiber", "VitA", "B1", "VitB2", "VitC", "Ca", "Fe", "Carb", "Iodine", "Na", "Zn", "each"}
-        Dim headField() As String = New String() {"ชื่อสูตรอาหาร->%RDA", "%พลังงาน", "%โปรตีน", "%ไขมัน", "%ใยอาหาร", "%วิตามินเอ", "%วิตามินบี 1", "%วิตามินบี 2", _
-                "%วิตามินซี", "%แคลเซียม", "%เหล็ก", "%คาร์โบไฮเดรต", "%ไอโอดีน", "%โซเดียม", "%สังกะสี"}
+        FirstFieldsShort = New String() {"recipe_name", "Cal", "Prot", "Fat", "Carb", "Fiber", "VitA", "B1", "VitB2", "VitC", "Ca", "Fe", "Iodine", "Na", "Zn", "each"}
+        Dim headField() As String = New String() {"ชื่อสูตรอาหาร->%RDA", "%พลังงาน", "%โปรตีน", "%ไขมัน", "%คาร์โบไฮเดรต", "%ใยอาหาร", "%วิตามินเอ", "%วิตามินบี 1", "%วิตามินบี 2", _
+                "%วิตามินซี", "%แคลเซียม", "%เหล็ก", "%ไอโอดีน", "%โซเดียม", "%สังกะสี"}
 
         '=== สร้างกรอบตารางข้อมูลไว้ใส่ใน Excel
         al.Clear()

@@ -71,6 +71,11 @@ Public Class ExportTests
         sheet = Exported.Rows()
         ' 151 kcal per 100 g x 75 g / 100 x 40 / 560 = 8.09; banana 110 x 75 / 100 x 40 / 560 = 5.89.
         Assert.Equal({"กล้วยบวชชี 000005.89", "ไข่ตุ๋น 000008.09"}, sheet.Skip(1).Select(Function(r) r(0) & " " & r(1)))
+        ' Every column follows food_RDA's order, as the evaluation tab does: egg custard's vitamin A,
+        ' (200 x 140 + 100 x 2) / 300 g x 75 g / 100 x 40 / 200 = 14.10.
+        Entry.Tick(form, "ไข่ตุ๋น")
+        Dim shown = form.DataGridView3.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = "ไข่ตุ๋น")
+        Assert.Equal({14.1, 14.1}, {CDbl(shown.Cells("วิตามินเอ").Value), CDbl(sheet(2)(Array.IndexOf(sheet(0), "%วิตามินเอ")))})
         form.Close()
     End Sub
 End Class

@@ -275,7 +275,7 @@ Partial Public Class Form1
         ' wins. With an empty table no row is read, so the header fields keep their previous
         ' values.
         Do While (dr.Read())
-            txtFormula1.Text = dr(0)
+            txtFormula1.Text = dr(0).ToString
             lblPRecord.Text = dr(1).ToString
             TxtNPerson.Text = dr(2).ToString
             txtFSource.Text = dr(3).ToString
@@ -330,7 +330,7 @@ Partial Public Class Form1
 
         intx = 0
         Do While (dr.Read())
-            txtFormula1.Text = dr(0)
+            txtFormula1.Text = dr(0).ToString
             lblPRecord.Text = dr(1).ToString
             TxtNPerson.Text = dr(2).ToString
             txtFSource.Text = dr(3).ToString

@@ -355,11 +355,12 @@ Partial Public Class Form1
         ElseIf cmbFoodTypeE.Text.Trim = "เครื่องดื่ม" Then
             intRecipeType = 4
         End If
-        ' insert to recipe table
+        ' insert to recipe table; the recipe and its rows are kept together or not at all
+        Dim tran As OleDbTransaction = MyConn.BeginTransaction()
         strCode = "INSERT INTO recipe (person,recipe_name,recipe_code,project,recipe_type) values(?,?,?,?,?)"
-        cmda = New OleDbCommand(strCode, MyConn)
+        cmda = New OleDbCommand(strCode, MyConn, tran)
         cmda.Parameters.Add(New OleDbParameter("Person", TxtNPerson.Text))
-        cmda.Parameters.Add(New OleDbParameter("RecipeName", txtFormula1.Text))
+        cmda.Parameters.Add(New OleDbParameter("RecipeName", txtFormula1.Text.Trim))
         cmda.Parameters.Add(New OleDbParameter("RecipeCode", intMaxCode))
         cmda.Parameters.Add(New OleDbParameter("PSource", txtFSource.Text))
         cmda.Parameters.Add(New OleDbParameter("RecipeType", intRecipeType))
@@ -561,17 +562,24 @@ Partial Public Class Form1
         For intState = 0 To 29
             If strFoodCode(intState).Trim <> "" Then
                 dblAmount = 0
-                If strOAmount(intState) <> "" Then
-                    ' The text is converted to Double implicitly, so a non-numeric amount raises
-                    ' an exception here rather than being skipped.
-                    dblAmount = dblAmount + strOAmount(intState)
-                End If
-                If strUnit(intState) <> "" Then
-                    ' The second field is multiplied by 1000 before being added, and the sum is
-                    ' stored as amount_gm. For example, "250" plus "1" gives 1250.
-                    dblAmount = dblAmount + (strUnit(intState) * 1000)
+                Try
+                    If strOAmount(intState) <> "" Then
+                        ' The text is converted to Double implicitly, so a non-numeric amount
+                        ' stops the save below rather than being skipped.
+                        dblAmount = dblAmount + strOAmount(intState)
+                    End If
+                    If strUnit(intState) <> "" Then
+                        ' The second field is multiplied by 1000 before being added, and the sum is
+                        ' stored as amount_gm. For example, "250" plus "1" gives 1250.
+                        dblAmount = dblAmount + (strUnit(intState) * 1000)
 
-                End If
+                    End If
+                Catch ex As Exception
+                    MessageBox.Show("ปริมาณที่กิน " & strUnit(intState) & " กิโลกรัม " & strOAmount(intState) & " กรัม มีตัวอักษรที่ไม่ใช่ตัวเลขอยู่ กรุณาแก้ไขด้วยครับ")
+                    tran.Rollback()
+                    MyConn.Close()
+                    Exit Sub
+                End Try
                 If strUO(intState).Trim <> "" Then
                     Dim dblU As String = strOUnit(intState)
                     Try
@@ -581,16 +589,15 @@ Partial Public Class Form1
                     Catch ex As Exception
                         dblOAmount = 0
                         MessageBox.Show("จำนวนซื้อ " & strUO(intState) & " " & dblU & " มีตัวอักษรที่ไม่ใช่ตัวเลขอยู่ กรุณาแก้ไขด้วยครับ" & vbCrLf & "โดยเลือกตัวเลขที่มีค่ามากที่สุดมาใช้")
+                        ' The recipe row and any earlier ingredient rows are taken back.
+                        tran.Rollback()
                         MyConn.Close()
-                        ' By this point the recipe row and any earlier ingredient rows have
-                        ' already been inserted, so exiting here leaves a recipe with only part of
-                        ' its ingredients.
                         Exit Sub
                     End Try
 
                 End If
                 strCode = "INSERT INTO recipe_composition (recipe_code,code,thai_name,amount_oth,unit_oth,amount_gm) values(?,?,?,?,?,?)"
-                cmda = New OleDbCommand(strCode, MyConn)
+                cmda = New OleDbCommand(strCode, MyConn, tran)
                 cmda.Parameters.Add(New OleDbParameter("Code", intMaxCode))
                 cmda.Parameters.Add(New OleDbParameter("FoodCode", strFoodCode(intState)))
                 cmda.Parameters.Add(New OleDbParameter("FoodName", strFoodName(intState)))
@@ -601,6 +608,7 @@ Partial Public Class Form1
                 cmda.Dispose()
             End If
         Next
+        tran.Commit()
         MyConn.Close()
         MessageBox.Show("ใส่ข้อมูลในฐานข้อมูลเสร็จแล้ว")
         ClearForm()

@@ -98,7 +98,7 @@ Partial Public Class Form1
         dr = cmda.ExecuteReader
         xxtype = 0
         While dr.Read
-            txtFormula1.Text = dr.Item(0)
+            txtFormula1.Text = dr.Item(0).ToString
             lblPRecord.Text = dr.Item(1).ToString
             TxtNPerson.Text = dr.Item(2).ToString
             txtFSource.Text = dr.Item(3).ToString
@@ -140,7 +140,7 @@ Partial Public Class Form1
         dr = cmda.ExecuteReader
         xxmax = 0
         While dr.Read
-            xxmax = dr.Item(0)
+            If dr.Item(0) IsNot DBNull.Value Then xxmax = dr.Item(0)
         End While
         dr.Close()
 
@@ -161,7 +161,7 @@ Partial Public Class Form1
         dr = cmda.ExecuteReader
         xxtype = 0
         While dr.Read
-            txtFormula1.Text = dr.Item(0)
+            txtFormula1.Text = dr.Item(0).ToString
             lblPRecord.Text = dr.Item(1).ToString
             TxtNPerson.Text = dr.Item(2).ToString
             txtFSource.Text = dr.Item(3).ToString
@@ -201,7 +201,7 @@ Partial Public Class Form1
         dr = cmda.ExecuteReader
         xxmin = 0
         While dr.Read
-            xxmin = dr.Item(0)
+            If dr.Item(0) IsNot DBNull.Value Then xxmin = dr.Item(0)
         End While
         dr.Close()
 
@@ -219,7 +219,7 @@ Partial Public Class Form1
         dr = cmda.ExecuteReader
         xxtype = 0
         While dr.Read
-            txtFormula1.Text = dr.Item(0)
+            txtFormula1.Text = dr.Item(0).ToString
             lblPRecord.Text = dr.Item(1).ToString
             TxtNPerson.Text = dr.Item(2).ToString
             txtFSource.Text = dr.Item(3).ToString

@@ -37,8 +37,10 @@ Partial Public Class Form1
 
         ' OleDb binds "?" placeholders by position, not by parameter name. The Add calls below
         ' must stay in the same order as the placeholders.
+        ' The update, the delete and the inserts are kept together or not at all.
+        Dim tran As OleDb.OleDbTransaction = MyConn.BeginTransaction()
         strSQL = "update recipe set person=?,recipe_name=?,project=?,recipe_type=? where recipe_code=?"
-        cmda = New OleDb.OleDbCommand(strSQL, MyConn)
+        cmda = New OleDb.OleDbCommand(strSQL, MyConn, tran)
 
 
         cmda.Parameters.Add(New OleDb.OleDbParameter("Person", TxtNPerson.Text))
@@ -53,7 +55,7 @@ Partial Public Class Form1
         ' All ingredient rows for this recipe are removed and then rebuilt from the 30 form rows
         ' below. Rows cleared on the form therefore disappear from the database.
         strSQL = "delete from recipe_composition where recipe_code=?"
-        cmda = New OleDb.OleDbCommand(strSQL, MyConn)
+        cmda = New OleDb.OleDbCommand(strSQL, MyConn, tran)
         cmda.Parameters.Add(New OleDb.OleDbParameter("RecipeCode", lblPRecord.Text))
         cmda.ExecuteNonQuery()
 
@@ -256,14 +258,21 @@ Partial Public Class Form1
         For tempI = 0 To 29
             If aF(tempI).Trim <> "" Then
                 netAmount = 0
-                If aO(tempI) <> "" Then
-                    ' The gram box and the thousands box add up to one gram total. For example,
-                    ' "250" here and "1" in aU give 1250 grams in amount_gm.
-                    netAmount = netAmount + CDbl(aO(tempI))
-                End If
-                If aU(tempI) <> "" Then
-                    netAmount = netAmount + CDbl(aU(tempI)) * 1000
-                End If
+                Try
+                    If aO(tempI) <> "" Then
+                        ' The gram box and the thousands box add up to one gram total. For
+                        ' example, "250" here and "1" in aU give 1250 grams in amount_gm.
+                        netAmount = netAmount + CDbl(aO(tempI))
+                    End If
+                    If aU(tempI) <> "" Then
+                        netAmount = netAmount + CDbl(aU(tempI)) * 1000
+                    End If
+                Catch ex As Exception
+                    MessageBox.Show("ปริมาณที่กิน " & aU(tempI) & " กิโลกรัม " & aO(tempI) & " กรัม มีตัวอักษรที่ไม่ใช่ตัวเลขอยู่ กรุณาแก้ไขด้วยครับ")
+                    tran.Rollback()
+                    MyConn.Close()
+                    Exit Sub
+                End Try
                 ' This only checks that the purchase amount parses as a number. The text in aUO,
                 ' not netFixedAmount, is what gets stored in amount_oth.
                 If aUO(tempI).Trim <> "" Then
@@ -274,6 +283,7 @@ Partial Public Class Form1
                     Catch ex As Exception
                         netFixedAmount = 0
                         MessageBox.Show("จำนวนซื้อ " & aUO(tempI) & " " & txt & " มีตัวอักษรที่ไม่ใช่ตัวเลขอยู่ กรุณาแก้ไขด้วยครับ" & vbCrLf & "โดยเลือกตัวเลขที่มีค่ามากที่สุดมาใช้")
+                        tran.Rollback()
                         MyConn.Close()
                         Exit Sub
                     End Try
@@ -283,7 +293,7 @@ Partial Public Class Form1
                 ' thai_name, amount_oth, unit_oth, amount_gm.
                 strSQL = "INSERT INTO recipe_composition (recipe_code,code,thai_name," _
                         & "amount_oth,unit_oth,amount_gm) values(?,?,?,?,?,?)"
-                cmda = New OleDb.OleDbCommand(strSQL, MyConn)
+                cmda = New OleDb.OleDbCommand(strSQL, MyConn, tran)
 
                 cmda.Parameters.Add(New OleDb.OleDbParameter("Code", lblPRecord.Text))
                 cmda.Parameters.Add(New OleDb.OleDbParameter("FoodCode", aF(tempI)))
@@ -297,6 +307,7 @@ Partial Public Class Form1
             End If
         Next
 
+        tran.Commit()
         MyConn.Close()
         MessageBox.Show("แก้ไขข้อมูลในฐานข้อมูลเสร็จแล้ว")
         ClearForm()

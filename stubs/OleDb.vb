@@ -26,8 +26,28 @@ Namespace Global.System.Data.OleDb
             Sqlite.Close()
         End Sub
 
+        Public Function BeginTransaction() As OleDbTransaction
+            Return New OleDbTransaction(Sqlite.BeginTransaction())
+        End Function
+
         Public Sub Dispose() Implements IDisposable.Dispose
             Sqlite.Dispose()
+        End Sub
+    End Class
+
+    Public Class OleDbTransaction
+        Private ReadOnly transaction As SqliteTransaction
+
+        Friend Sub New(ByVal transaction As SqliteTransaction)
+            Me.transaction = transaction
+        End Sub
+
+        Public Sub Commit()
+            transaction.Commit()
+        End Sub
+
+        Public Sub Rollback()
+            transaction.Rollback()
         End Sub
     End Class
 
@@ -59,6 +79,11 @@ Namespace Global.System.Data.OleDb
         Public Sub New(ByVal cmdText As String, ByVal connection As OleDbConnection)
             CommandText = cmdText
             Me.Connection = connection
+        End Sub
+
+        ' SQLite runs every command of a connection inside its open transaction.
+        Public Sub New(ByVal cmdText As String, ByVal connection As OleDbConnection, ByVal transaction As OleDbTransaction)
+            Me.New(cmdText, connection)
         End Sub
 
         Private Function ToSqlite() As SqliteCommand

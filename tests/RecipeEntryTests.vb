@@ -31,12 +31,26 @@ Public Class RecipeEntryTests
         Entry.Save(form, "ไข่ตุ๋น", 1, "อาหารคาว", "ไข่ไก่:50")
         Assert.Contains("มีสูตรอาหาชื่อนี้อยู่แล้วในตาราง กรุณาใส่ชื่อใหม่ หรือลบสูตรเก่าออกก่อนครับ", Ui.Messages)
         Assert.Equal(2, Ui.Query(form, "select * from recipe").Count)
+
+        ' A later row that is not a number leaves nothing behind, so the mended recipe saves.
+        Entry.Save(form, "แกงจืด", 2, "อาหารคาว", "ไข่ไก่:100", "ผักคะน้า:ร้อย")
+        form.txtUO2.Text = "สอง"
+        Entry.Save(form, "แกงจืด", 2, "อาหารคาว", "ไข่ไก่:100", "ผักคะน้า:50")
+        Assert.Equal(2, Ui.Query(form, "select * from recipe").Count)
+        Assert.Equal(3, Ui.Query(form, "select * from recipe_composition").Count)
+        form.txtUO2.Text = ""
+        Entry.Save(form, "แกงจืด", 2, "อาหารคาว", "ไข่ไก่:100", "ผักคะน้า:50")
+        Assert.Equal({3L, 3L}, Ui.Query(form, "select recipe_code from recipe_composition where recipe_code=3").Select(Function(r) r(0)))
         form.Close()
     End Sub
 
     <Fact>
     Public Sub BrowsingLoadsTheHeaderAndIngredientRows()
         Dim form As Form1 = Ui.Open()
+        Ui.Tab(form, 2)
+        form.btnFNext.PerformClick()
+        form.btnFPrevious.PerformClick()
+        Assert.Equal("", form.txtFormula1.Text)
         Entry.Save(form, "ไข่ตุ๋น", 4, "อาหารคาว", "ไข่ไก่:200", "เนื้อหมู:100")
         Entry.Save(form, "กล้วยบวชชี", 2, "อาหารหวาน", "กล้วยน้ำว้า:150")
         Entry.Save(form, "นมสดเย็น", 1, "เครื่องดื่ม", "นมสด:200")
@@ -65,6 +79,10 @@ Public Class RecipeEntryTests
         form.TxtNPerson.Text = "8"
         form.txtamntO1.Text = "400"
         form.cmbF2.SelectedItem = "เนื้ออกไก่"
+        form.txtamntO2.Text = "ร้อย"
+        form.btnUpdate.PerformClick()
+        Assert.Equal({"ไข่ตุ๋น", 4L, 2L}, Ui.Query(form, "select recipe_name,person,(select count(*) from recipe_composition) from recipe")(0))
+        form.txtamntO2.Text = "100"
         form.btnUpdate.PerformClick()
         Assert.Equal({"ไข่ตุ๋นหมูสับ", 8L}, Ui.Query(form, "select recipe_name,person from recipe where recipe_code=1")(0))
         Dim rows = Ui.Query(form, "select code,amount_gm from recipe_composition where recipe_code=1 order by code")

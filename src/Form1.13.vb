@@ -63,7 +63,7 @@ Partial Public Class Form1
         If dr.Read Then
             RCode = dr(0)
             PRecord = dr(1)
-            SourceT = dr(2)
+            SourceT = dr(2).ToString
         End If
         dr.Close()
 
@@ -136,10 +136,10 @@ Partial Public Class Form1
                     If GramC > 0 And GramC < 0.1 Then
                         GramC = 0.1
                     Else
-                        strArrayE = GramC.ToString("#0.00").Split(".")
+                        strArrayE = (Math.Truncate(GramC * 100) / 100).ToString("#0.00").Split(".")
                         VolCal = CInt(strArrayE(1).Substring(0, 1))
                         weightCal = VolCal / 10
-                        If GramC - weightCal > 0 Then
+                        If Math.Round(GramC - weightCal, 9) > 0 Then
                             GramC = weightCal + 0.1
                         End If
                     End If
@@ -191,10 +191,10 @@ Partial Public Class Form1
                     If GramC > 0 And GramC < 0.1 Then
                         GramC = 0.1
                     Else
-                        strArrayE = GramC.ToString("#0.00").Split(".")
+                        strArrayE = (Math.Truncate(GramC * 100) / 100).ToString("#0.00").Split(".")
                         VolCal = CInt(strArrayE(1).Substring(0, 1))
                         weightCal = VolCal / 10
-                        If GramC - weightCal > 0 Then
+                        If Math.Round(GramC - weightCal, 9) > 0 Then
                             GramC = weightCal + 0.1
                         End If
                     End If
@@ -320,17 +320,16 @@ Partial Public Class Form1
             PercentR = (PrePrice / RDAList(index)) * 40
 
             If RDAList(index) > 0 Then
-                ' Below 35 is marked "x", and 35 up to but not including 45 is marked "/". Above
+                ' Below 35 is marked "x", and 35 up to but not including 45 is marked "/". From
                 ' 45, energy, protein, fat, carbohydrate and sodium are marked "o", and the rest
-                ' are marked "/". A value of exactly 45 matches none of these bands and gets the
-                ' error label.
+                ' are marked "/".
                 If PercentR >= 0 And PercentR < 35 Then
                     FPricePer = "x"
                 ElseIf PercentR < 0 Then
                     FPricePer = "x"
                 ElseIf PercentR >= 35 And PercentR < 45 Then
                     FPricePer = "/"
-                ElseIf PercentR > 45 Then
+                ElseIf PercentR >= 45 Then
                     Select Case index
                         Case 0, 1, 2, 3, 12
                             FPricePer = "o"

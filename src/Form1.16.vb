@@ -682,7 +682,7 @@ Partial Public Class Form1
         If dr.Read Then
             CodeInRecipe = dr(0)
             PersonS = dr(1)
-            ProjectS = dr(2)
+            ProjectS = dr(2).ToString
         End If
         dr.Close()
 
@@ -740,7 +740,7 @@ Partial Public Class Form1
 
         ' Grams of recipe per person. For example, 1000 g of ingredients for 4 persons gives 250
         ' g.
-        FoodAmount = TotalNutrient / TotalFoodWeight
+        If TotalFoodWeight > 0 Then FoodAmount = TotalNutrient / TotalFoodWeight
 
         ' When every nutrient sum is zero, for example with no ingredient rows, scaling is skipped
         ' and the sums stay 0. Otherwise each sum becomes an amount per 100 g of recipe: 20 g
@@ -822,7 +822,7 @@ Partial Public Class Form1
         If drR.Read Then
             CodeInRecipe = drR(0)
             PersonS = drR(1)
-            ProjectS = drR(2)
+            ProjectS = drR(2).ToString
         End If
         drR.Close()
         TotalFoodWeight = PersonS
@@ -876,7 +876,7 @@ Partial Public Class Form1
         ' The reader and connection are closed before the arithmetic, which needs only the local
         ' totals.
         MyConnR.Close()
-        FoodAmount = TotalNutrient / TotalFoodWeight
+        If TotalFoodWeight > 0 Then FoodAmount = TotalNutrient / TotalFoodWeight
 
 
         If TotalNutAmount > 0 Then

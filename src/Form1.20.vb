@@ -161,10 +161,10 @@ Partial Public Class Form1
                     If Truncate > 0 And Truncate < 0.1 Then
                         Truncate = 0.1
                     Else
-                        Dim S() As String = Truncate.ToString("#0.00").Split(".")
+                        Dim S() As String = (Math.Truncate(Truncate * 100) / 100).ToString("#0.00").Split(".")
                         gm_xi = S(1).Substring(0, 1)
                         tmp_Truncate = gm_xi / 10
-                        If Truncate - tmp_Truncate > 0.0 Then Truncate = tmp_Truncate + 0.1
+                        If Math.Round(Truncate - tmp_Truncate, 9) > 0.0 Then Truncate = tmp_Truncate + 0.1
                     End If
                     ' get fix amount in gm
                     PerWeight = Math.Truncate(PerWeight / FoodWeightArr(3)) + Truncate
@@ -201,10 +201,10 @@ Partial Public Class Form1
                     If Truncate > 0 And Truncate < 0.1 Then
                         Truncate = 0.1
                     Else
-                        Dim S() As String = Truncate.ToString("#0.00").Split(".")
+                        Dim S() As String = (Math.Truncate(Truncate * 100) / 100).ToString("#0.00").Split(".")
                         gm_xi = S(1).Substring(0, 1)
                         tmp_Truncate = gm_xi / 10
-                        If Truncate - tmp_Truncate > 0.0 Then Truncate = tmp_Truncate + 0.1
+                        If Math.Round(Truncate - tmp_Truncate, 9) > 0.0 Then Truncate = tmp_Truncate + 0.1
                     End If
                     ' A fraction that rounds up to a full kilogram is carried into the kilogram
                     ' count. For example, 2960 becomes 3 kg with no gram part.

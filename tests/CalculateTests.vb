@@ -62,6 +62,27 @@ Public Class CalculateTests
     End Sub
 
     <Fact>
+    Public Sub AlmostWholeAndExactTenthKilogramsAreBoughtAsTheyAreAndAMissingSourceIsNoError()
+        Dim form As Form1 = Ui.Open()
+        Entry.Save(form, "หมูไก่ทอด", 1, "อาหารคาว", "เนื้อหมู:998", "เนื้ออกไก่:2200")
+        Ui.Run(Ui.Db(form), "update recipe set project=null")
+        Entry.List(form)
+        form.txtPAmount.Text = "1"
+        Entry.Pick(form, "หมูไก่ทอด")
+        ' 998 g is one whole kilogram at 140 baht; 2.2 kg of chicken at 90 baht/kg stays 2.2 kg.
+        Assert.Equal({"เนื้อหมู", "1 กิโลกรัม", "998 กรัม", "140.00", "140 บาท/กิโลกรัม"}, Cells(form.DataGridView2, 0))
+        Assert.Equal({"เนื้ออกไก่", "2 กิโลกรัม 200 กรัม", "2 กิโลกรัม 200 กรัม", "198.00", "90 บาท/กิโลกรัม"}, Cells(form.DataGridView2, 1))
+
+        Entry.Menu(form, #12/15/2026#, "หมูไก่ทอด")
+        Ui.Tab(form, 0)
+        form.dtpShowFormulaDate.Value = #12/15/2026#
+        form.btnCalFormula2Day.PerformClick()
+        Assert.Equal({"เนื้อหมู", "1 กิโลกรัม", "140.00", "140.00/กิโลกรัม"}, Cells(form.DataGridView2, 0))
+        Assert.Equal({"เนื้ออกไก่", "2 กิโลกรัม 200 กรัม", "198.00", "90.00/กิโลกรัม"}, Cells(form.DataGridView2, 1))
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub EnterInTheDinerCountListsEatenAndBoughtWeights()
         Dim form As Form1 = WithRecipes()
         form.txtFormula1.Text = "ไข่ตุ๋น"

@@ -61,6 +61,7 @@ Partial Public Class Form1
             DBcon.Close()
             Exit Sub
         End If
+        DBcon.Close()
 
         ColHead = {"ชื่อสารอาหาร", "ปริมาณที่ได้รับ", "%RDA", "สรุป"}
         'Copy the column heads to al arraylist
@@ -427,6 +428,7 @@ Partial Public Class Form1
         Loop
 
         myRead.Close()
+        DBcon.Close()
 
         ' This exits before aAllListWeek is cleared, so the earlier list stays in place.
         If list_date.Count < 1 Then

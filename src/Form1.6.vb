@@ -171,6 +171,7 @@ Partial Public Class Form1
 
         If ARowDate.Count < 1 Then
             MsgBox("ไม่มีสูตรอาหารจัดเตรียมไว้เลยครับ")
+            DBConn.Close()
             Exit Sub
         End If
 
@@ -577,6 +578,7 @@ Partial Public Class Form1
                     strOrderBy = "Zn desc,recipe_name"
                 Case Else
                     MsgBox("มีข้อผิดพลาดบางประการกับรหัส กรุณาแจ้งผู้เขียนโปรแกรม")
+                    MyConn.Close()
                     Exit Sub
             End Select
         End If

@@ -134,56 +134,59 @@ Partial Public Class Form1
         ' at the end.
         System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("en-US")
 
-        '== Create the Excel Object
-        Dim oExcel As Object
-        ' Late binding through Object needs Excel installed on the machine and Option Strict Off
-        ' for the member calls below.
-        oExcel = CreateObject("Excel.Application")
-        '== Add a workbook
-        Dim oBook As Object
-        oBook = oExcel.Workbooks.Add
-        '== Select the first worksheet
-        Dim oSheet As Object
-        oSheet = oBook.Worksheets("Sheet1")
+        Try
+            '== Create the Excel Object
+            Dim oExcel As Object
+            ' Late binding through Object needs Excel installed on the machine and Option Strict Off
+            ' for the member calls below.
+            oExcel = CreateObject("Excel.Application")
+            '== Add a workbook
+            Dim oBook As Object
+            oBook = oExcel.Workbooks.Add
+            '== Select the first worksheet
+            Dim oSheet As Object
+            oSheet = oBook.Worksheets("Sheet1")
 
-        ' With UserControl set, Excel stays open for the user after this method drops its
-        ' references.
-        oExcel.Visible = True
-        oExcel.UserControl = True
+            ' With UserControl set, Excel stays open for the user after this method drops its
+            ' references.
+            oExcel.Visible = True
+            oExcel.UserControl = True
 
-        '== Define number formatting
-        '='B,J,N zero digit
-        '='C,E,K,L,O one digit
-        '='F,G,H,M two digit
-        If iVType = 1 Then
-            oSheet.Range("B:B,J:J,N:N").NumberFormat = "0"
-            oSheet.Range("C:E,K:L,O:O").NumberFormat = "0.0"
-            oSheet.Range("F:I,M:M").NumberFormat = "0.00"
-        Else
-            oSheet.Range("B:O").NumberFormat = "0.00"
-        End If
-        iCol = 0
-        '== Column headings
-        For Each dcColumn In dtData.Columns
-            iCol = iCol + 1
-            ' Excel cells start at 1, so headings go in row 1 and data starts in row 2.
-            oSheet.Cells(1, iCol) = dcColumn.ColumnName
-        Next
-
-        '== Data starts on line 2
-        iRow = 1
-        '== Rows
-        For Each drRow In dtData.Rows
-            iRow = iRow + 1
+            '== Define number formatting
+            '='B,J,N zero digit
+            '='C,E,K,L,O one digit
+            '='F,G,H,M two digit
+            If iVType = 1 Then
+                oSheet.Range("B:B,J:J,N:N").NumberFormat = "0"
+                oSheet.Range("C:E,K:L,O:O").NumberFormat = "0.0"
+                oSheet.Range("F:I,M:M").NumberFormat = "0.00"
+            Else
+                oSheet.Range("B:O").NumberFormat = "0.00"
+            End If
             iCol = 0
-            '== Columns
+            '== Column headings
             For Each dcColumn In dtData.Columns
                 iCol = iCol + 1
-                oSheet.Cells(iRow, iCol) = drRow(dcColumn.ColumnName)
+                ' Excel cells start at 1, so headings go in row 1 and data starts in row 2.
+                oSheet.Cells(1, iCol) = dcColumn.ColumnName
             Next
-        Next
 
-        System.Threading.Thread.CurrentThread.CurrentCulture = dc
+            '== Data starts on line 2
+            iRow = 1
+            '== Rows
+            For Each drRow In dtData.Rows
+                iRow = iRow + 1
+                iCol = 0
+                '== Columns
+                For Each dcColumn In dtData.Columns
+                    iCol = iCol + 1
+                    oSheet.Cells(iRow, iCol) = drRow(dcColumn.ColumnName)
+                Next
+            Next
+
+        Finally
+            System.Threading.Thread.CurrentThread.CurrentCulture = dc
+        End Try
 
     End Sub
 

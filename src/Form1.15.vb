@@ -236,10 +236,10 @@ Partial Public Class Form1
                     testSign = "x"
                 ElseIf PPPf >= 35 And PPPf < 45 Then
                     testSign = "/"
-                ElseIf PPPf > 45 Then
+                ElseIf PPPf >= 45 Then
                     Select Case ipass
                         ' Through MainIndex, rows 0 to 3 and 12 are Cal, Prot, Fat, Carb and Na;
-                        ' only these get "o" above 45, the rest get "/".
+                        ' only these get "o" from 45, the rest get "/".
                         Case 0, 1, 2, 3, 12
                             testSign = "o"
                         Case Else

@@ -361,6 +361,7 @@ M1:     For j = 0 To aAllList.Count - 1
         e.Graphics.ResetTransform()
         backBrush.Dispose()
         foreBrush.Dispose()
+        sf.Dispose()
     End Sub
 
     ''' <summary>
@@ -400,6 +401,7 @@ M1:     For j = 0 To aAllList.Count - 1
         e.Graphics.ResetTransform()
         backBrush.Dispose()
         foreBrush.Dispose()
+        sf.Dispose()
     End Sub
 
 End Class

@@ -142,7 +142,7 @@ Partial Public Class Form1
 
                 ' A nutrient whose RDA is not positive gets a blank rating instead of a band.
                 If alRDA(jj) > 0 Then
-                    ' Under 35, negatives included, is "x". From 35 up to below 45 is "/". Above
+                    ' Under 35, negatives included, is "x". From 35 up to below 45 is "/". From
                     ' 45, only indices 0 to 3 and 12 of arrNutrients get "o", and the rest stay
                     ' "/". For example, 42 gives "/".
                     If (valueRDA >= 0 And valueRDA < 35) Then
@@ -151,7 +151,7 @@ Partial Public Class Form1
                         ssum = "x"
                     ElseIf (valueRDA >= 35 And valueRDA < 45) Then
                         ssum = "/"
-                    ElseIf (valueRDA > 45) Then
+                    ElseIf (valueRDA >= 45) Then
                         Select Case jj
                             Case 0, 1, 2, 3, 12
                                 ssum = "o"
@@ -269,7 +269,7 @@ Partial Public Class Form1
                     ssum = "x"
                 ElseIf (valueRDA >= 35 And valueRDA < 45) Then
                     ssum = "/"
-                ElseIf (valueRDA > 45) Then
+                ElseIf (valueRDA >= 45) Then
                     Select Case jj
                         Case 0, 1, 2, 3, 12
                             ssum = "o"

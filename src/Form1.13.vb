@@ -31,335 +31,338 @@ Partial Public Class Form1
         Dim PrePrice As Double, PercentR As Double, FPricePer As String
         Dim rowrowSumPerPerson As DataRow
         Dim rowTemp As DataRow
-
-        strCalMatch = {"Cal", "Prot", "Fat", "Carb", "Na", "K", "Ca", "Mg", "P", "Fe", "Cu", "Mn", "Zn", "Co", "B1", "Moist", "Ash", "Fiber", "choles", "Se", "Iodine", "VitA", "VitC", "VitB2"}
-        NRDA = {"พลังงาน", "โปรตีน", "ไขมัน", "คาร์โบไฮเดรต", "ใยอาหาร", "วิตามินเอ", "วิตามินบี 1", "วิตามินบี 2", "วิตามินซี", "แคลเซียม", "เหล็ก", "ไอโอดีน", "โซเดียม", "สังกะสี"}
-        ' Each entry gives the strCalMatch index for the NRDA entry at the same position. For
-        ' example, position 4 maps to 17, which is "Fiber". NRDA, RDAMatch and the list from
-        ' GetFoodRDA are read with the same index, so all three must keep the same order and
-        ' length.
-        RDAMatch = {0, 1, 2, 3, 17, 21, 14, 23, 22, 6, 9, 20, 4, 12}
-        strUnit = {"ชื่อวัตถุดิบ", "ปริมาณที่ซื้อ/ใช้", "น้ำหนักที่กิน", "ราคาที่ซื้อ", "ราคา/หน่วย"}
-
-        ' The names in al must match the column names that the rows below set on excelTable.
-        al.Clear()
-        For index = 0 To strUnit.GetUpperBound(0)
-            al.Add(strUnit(index))
-        Next index
-        Matching.Clear()
-        For index = 0 To strCalMatch.GetUpperBound(0)
-            Matching.Add(0)
-        Next index
-
-        TDS = CreateDataSet()
-        Recipe = txtFormula1.Text
-        SourceT = ""
-
-        TSql = "select recipe_code,person,project from recipe where recipe_name = ?"
-        cmda = New OleDbCommand(TSql, MyConn)
-        cmda.Parameters.Add(New OleDbParameter("RecipeName", txtFormula1.Text))
-        dr = cmda.ExecuteReader()
-        ' If no recipe matches the name, RCode and PRecord stay 0 and SourceT stays empty.
-        If dr.Read Then
-            RCode = dr(0)
-            PRecord = dr(1)
-            SourceT = dr(2).ToString
-        End If
-        dr.Close()
-
-        lblPRecord.Text = RCode.ToString
-        ' If the serving count is not a number, the recipe's stored person count is put back in
-        ' the box before it is parsed again.
         Try
-            PAmount = CDbl(txtPAmount.Text)
-        Catch ex As Exception
-            txtPAmount.Text = PRecord.ToString
-        End Try
-        PAmount = CDbl(txtPAmount.Text)
 
-        TSql = "select amount_gm,code,amount_oth,unit_oth,thai_name from recipe_composition where recipe_code=?"
-        cmda = New OleDbCommand(TSql, MyConn)
-        cmda.Parameters.Add(New OleDbParameter("Code", RCode))
-        dr = cmda.ExecuteReader()
-        TAmount = 0
-        NAmount = 0
-        TPrice = 0
-        PriceList.Clear()
-        While dr.Read
-            ' A missing unit becomes an empty string so it can be joined into the message below.
-            If dr(3) Is DBNull.Value Then
-                strUnitP = ""
-            Else
-                strUnitP = dr(3)
+            strCalMatch = {"Cal", "Prot", "Fat", "Carb", "Na", "K", "Ca", "Mg", "P", "Fe", "Cu", "Mn", "Zn", "Co", "B1", "Moist", "Ash", "Fiber", "choles", "Se", "Iodine", "VitA", "VitC", "VitB2"}
+            NRDA = {"พลังงาน", "โปรตีน", "ไขมัน", "คาร์โบไฮเดรต", "ใยอาหาร", "วิตามินเอ", "วิตามินบี 1", "วิตามินบี 2", "วิตามินซี", "แคลเซียม", "เหล็ก", "ไอโอดีน", "โซเดียม", "สังกะสี"}
+            ' Each entry gives the strCalMatch index for the NRDA entry at the same position. For
+            ' example, position 4 maps to 17, which is "Fiber". NRDA, RDAMatch and the list from
+            ' GetFoodRDA are read with the same index, so all three must keep the same order and
+            ' length.
+            RDAMatch = {0, 1, 2, 3, 17, 21, 14, 23, 22, 6, 9, 20, 4, 12}
+            strUnit = {"ชื่อวัตถุดิบ", "ปริมาณที่ซื้อ/ใช้", "น้ำหนักที่กิน", "ราคาที่ซื้อ", "ราคา/หน่วย"}
+
+            ' The names in al must match the column names that the rows below set on excelTable.
+            al.Clear()
+            For index = 0 To strUnit.GetUpperBound(0)
+                al.Add(strUnit(index))
+            Next index
+            Matching.Clear()
+            For index = 0 To strCalMatch.GetUpperBound(0)
+                Matching.Add(0)
+            Next index
+
+            TDS = CreateDataSet()
+            Recipe = txtFormula1.Text
+            SourceT = ""
+
+            TSql = "select recipe_code,person,project from recipe where recipe_name = ?"
+            cmda = New OleDbCommand(TSql, MyConn)
+            cmda.Parameters.Add(New OleDbParameter("RecipeName", txtFormula1.Text))
+            dr = cmda.ExecuteReader()
+            ' If no recipe matches the name, RCode and PRecord stay 0 and SourceT stays empty.
+            If dr.Read Then
+                RCode = dr(0)
+                PRecord = dr(1)
+                SourceT = dr(2).ToString
             End If
+            dr.Close()
 
-            ' A buy amount that is null, blank or non-numeric counts as 0. A non-numeric amount
-            ' also shows a message to the user.
-            If dr(2) Is DBNull.Value Then
-                buyNum = 0
-            Else
-                If dr(2) = "" Then
+            lblPRecord.Text = RCode.ToString
+            ' If the serving count is not a number, the recipe's stored person count is put back in
+            ' the box before it is parsed again.
+            Try
+                PAmount = CDbl(txtPAmount.Text)
+            Catch ex As Exception
+                txtPAmount.Text = PRecord.ToString
+            End Try
+            PAmount = CDbl(txtPAmount.Text)
+
+            TSql = "select amount_gm,code,amount_oth,unit_oth,thai_name from recipe_composition where recipe_code=?"
+            cmda = New OleDbCommand(TSql, MyConn)
+            cmda.Parameters.Add(New OleDbParameter("Code", RCode))
+            dr = cmda.ExecuteReader()
+            TAmount = 0
+            NAmount = 0
+            TPrice = 0
+            PriceList.Clear()
+            While dr.Read
+                ' A missing unit becomes an empty string so it can be joined into the message below.
+                If dr(3) Is DBNull.Value Then
+                    strUnitP = ""
+                Else
+                    strUnitP = dr(3)
+                End If
+
+                ' A buy amount that is null, blank or non-numeric counts as 0. A non-numeric amount
+                ' also shows a message to the user.
+                If dr(2) Is DBNull.Value Then
                     buyNum = 0
                 Else
-                    Try
-                        buyNum = CDbl(dr(2))
-                    Catch ex As Exception
+                    If dr(2) = "" Then
                         buyNum = 0
-                        MessageBox.Show("จำนวนซื้อ " & dr(2) & " " & strUnitP & " มีตัวอักษรที่ไม่ใช่ตัวเลขอยู่ กรุณาแก้ไขด้วยครับ" & vbNewLine & "โดยเลือกตัวเลขที่มีค่ามากที่สุดมาใช้")
-                    End Try
-                End If
-            End If
-            strFoodCode = dr(1)
-            strPUnit = GetFoodUnit(strFoodCode)
-            ' Recipe amounts are stored for PRecord people and scaled to PAmount people. For
-            ' example, 200 g for 4 people becomes 500 g for 10 people.
-            GramP = CDbl(dr(0)) * PAmount / PRecord
-            UnitP = buyNum * PAmount / PRecord
-
-            TAmount = TAmount + GramP
-
-            BuyRatio = GetBuyRatio(strFoodCode, 0, 1)
-
-            ' BuyRatio(0) is a percentage, so dividing by it scales the eaten weight up to the
-            ' weight to buy. For example, 150 g eaten at 75 gives 200 g to buy.
-            IPrice = GramP / (BuyRatio(0) / 100)
-
-            ' The price is charged per whole pack of BuyRatio(3), with a partial pack rounded up.
-            ' If BuyRatio(3) is zero or negative, the ingredient costs 0.
-            If BuyRatio(3) > 0 Then
-                If strPUnit = "กิโลกรัม" Or strPUnit = "กรัม" Then
-                    ' For weight units, the fraction of a pack is rounded up to the next tenth.
-                    ' For example, 234 / 100 = 2.34 gives 2.4 packs. This relies on the current
-                    ' culture formatting decimals with a '.' separator.
-                    GramCounter = IPrice / BuyRatio(3)
-                    GramC = GramCounter - Math.Truncate(IPrice / BuyRatio(3))
-                    If GramC > 0 And GramC < 0.1 Then
-                        GramC = 0.1
                     Else
-                        strArrayE = (Math.Truncate(GramC * 100) / 100).ToString("#0.00").Split(".")
-                        VolCal = CInt(strArrayE(1).Substring(0, 1))
-                        weightCal = VolCal / 10
-                        If Math.Round(GramC - weightCal, 9) > 0 Then
-                            GramC = weightCal + 0.1
+                        Try
+                            buyNum = CDbl(dr(2))
+                        Catch ex As Exception
+                            buyNum = 0
+                            MessageBox.Show("จำนวนซื้อ " & dr(2) & " " & strUnitP & " มีตัวอักษรที่ไม่ใช่ตัวเลขอยู่ กรุณาแก้ไขด้วยครับ" & vbNewLine & "โดยเลือกตัวเลขที่มีค่ามากที่สุดมาใช้")
+                        End Try
+                    End If
+                End If
+                strFoodCode = dr(1)
+                strPUnit = GetFoodUnit(strFoodCode)
+                ' Recipe amounts are stored for PRecord people and scaled to PAmount people. For
+                ' example, 200 g for 4 people becomes 500 g for 10 people.
+                GramP = CDbl(dr(0)) * PAmount / PRecord
+                UnitP = buyNum * PAmount / PRecord
+
+                TAmount = TAmount + GramP
+
+                BuyRatio = GetBuyRatio(strFoodCode, 0, 1)
+
+                ' BuyRatio(0) is a percentage, so dividing by it scales the eaten weight up to the
+                ' weight to buy. For example, 150 g eaten at 75 gives 200 g to buy.
+                IPrice = GramP / (BuyRatio(0) / 100)
+
+                ' The price is charged per whole pack of BuyRatio(3), with a partial pack rounded up.
+                ' If BuyRatio(3) is zero or negative, the ingredient costs 0.
+                If BuyRatio(3) > 0 Then
+                    If strPUnit = "กิโลกรัม" Or strPUnit = "กรัม" Then
+                        ' For weight units, the fraction of a pack is rounded up to the next tenth.
+                        ' For example, 234 / 100 = 2.34 gives 2.4 packs. This relies on the current
+                        ' culture formatting decimals with a '.' separator.
+                        GramCounter = IPrice / BuyRatio(3)
+                        GramC = GramCounter - Math.Truncate(IPrice / BuyRatio(3))
+                        If GramC > 0 And GramC < 0.1 Then
+                            GramC = 0.1
+                        Else
+                            strArrayE = (Math.Truncate(GramC * 100) / 100).ToString("#0.00").Split(".")
+                            VolCal = CInt(strArrayE(1).Substring(0, 1))
+                            weightCal = VolCal / 10
+                            If Math.Round(GramC - weightCal, 9) > 0 Then
+                                GramC = weightCal + 0.1
+                            End If
+                        End If
+                        gramCal = Math.Truncate(IPrice / BuyRatio(3)) + GramC
+                    Else
+                        ' Other units are rounded up to the next quarter pack. For example, 2.3
+                        ' becomes 2.5, and 2.8 becomes 3.
+                        GramCounter = IPrice / BuyRatio(3)
+                        GramC = GramCounter - Math.Truncate(IPrice / BuyRatio(3))
+                        If GramC > 0 And GramC <= 0.25 Then
+                            GramC = 0.25
+                        ElseIf GramC > 0.25 And GramC <= 0.5 Then
+                            GramC = 0.5
+                        ElseIf GramC > 0.5 And GramC <= 0.75 Then
+                            GramC = 0.75
+                        ElseIf GramC > 0.75 And GramC < 1 Then
+                            GramC = 1
+                        End If
+                        gramCal = Math.Truncate(IPrice / BuyRatio(3)) + GramC
+                    End If
+                    CalPrice = BuyRatio(2) * gramCal
+                Else
+                    CalPrice = 0
+                End If
+                TPrice = TPrice + CalPrice
+                PriceUnit = BuyRatio(2) & " บาท/" & BuyRatio(1)
+
+                PriceList.Add(strFoodCode)
+
+                rowPriceSum = TDS.Tables.Item("excelTable").NewRow()
+                rowPriceSum.Item("ชื่อวัตถุดิบ") = dr(4)
+                strPUnit = strPUnit.Trim
+                strBuy = ""
+                strArrayA = ""
+
+                If strPUnit = "" Then
+                    rowPriceSum.Item("ปริมาณที่ซื้อ/ใช้") = "ยังไม่ได้ใส่ข้อมูล"
+                Else
+                    ' This produces the bought-quantity text from the same scaled-up weight used for
+                    ' the price.
+                    weightCal = GramP / (BuyRatio(0) / 100)
+                    UnitAmount = CDbl(BuyRatio(3))
+                    If strPUnit = "กิโลกรัม" Or strPUnit = "กรัม" Then
+                        ' The weight in grams is split into whole kilograms plus a fraction rounded up
+                        ' to the next tenth of a kilogram. For example, 1234 g gives 1 kg and 0.234,
+                        ' which rounds to 0.3 and shows as 300 g.
+                        GramPer = Math.Truncate(weightCal / 1000)
+                        GramC = weightCal / 1000 - GramPer
+                        If GramC > 0 And GramC < 0.1 Then
+                            GramC = 0.1
+                        Else
+                            strArrayE = (Math.Truncate(GramC * 100) / 100).ToString("#0.00").Split(".")
+                            VolCal = CInt(strArrayE(1).Substring(0, 1))
+                            weightCal = VolCal / 10
+                            If Math.Round(GramC - weightCal, 9) > 0 Then
+                                GramC = weightCal + 0.1
+                            End If
+                        End If
+                        ' A fraction that rounds up to a full kilogram is carried into the kilogram
+                        ' count. For example, 0.95 becomes 1.0, which becomes one more kilogram and 0
+                        ' g.
+                        If GramC = 1 Then
+                            GramPer = GramPer + GramC
+                            GramC = 0
+                        Else
+                            GramC = Math.Round(GramC * 1000)
+                        End If
+                        If GramPer > 0 And GramC > 0 Then
+                            strBuy = (GramPer.ToString & " กิโลกรัม " & GramC.ToString & " กรัม")
+                        ElseIf GramPer > 0 And GramC = 0 Then
+                            strBuy = (GramPer.ToString & " กิโลกรัม")
+                        ElseIf GramPer = 0 And GramC > 0 Then
+                            strBuy = (GramC.ToString & " กรัม")
+                        Else
+                            strBuy = ("ไม่ได้ใส่ข้อมูล")
+                        End If
+                    Else
+                        ' Units that are not weights show whole packs plus a quarter fraction. A
+                        ' remainder above 0.75 counts as one more whole pack instead.
+                        GramPer = Math.Truncate(weightCal / UnitAmount)
+                        GramC = weightCal / UnitAmount - GramPer
+                        If GramC > 0 And GramC <= 0.25 Then
+                            strArrayA = ("1/4")
+                        ElseIf GramC > 0.25 And GramC <= 0.5 Then
+                            strArrayA = ("1/2")
+                        ElseIf GramC > 0.5 And GramC <= 0.75 Then
+                            strArrayA = ("3/4")
+                        ElseIf GramC > 0.75 And GramC < 1 Then
+                            GramPer = GramPer + 1
+                        End If
+                        If GramPer > 0 Then
+                            strBuy = (GramPer.ToString & " " & strArrayA & " " & strPUnit)
+                        Else
+                            strBuy = (strArrayA & " " & strPUnit)
                         End If
                     End If
-                    gramCal = Math.Truncate(IPrice / BuyRatio(3)) + GramC
-                Else
-                    ' Other units are rounded up to the next quarter pack. For example, 2.3
-                    ' becomes 2.5, and 2.8 becomes 3.
-                    GramCounter = IPrice / BuyRatio(3)
-                    GramC = GramCounter - Math.Truncate(IPrice / BuyRatio(3))
-                    If GramC > 0 And GramC <= 0.25 Then
-                        GramC = 0.25
-                    ElseIf GramC > 0.25 And GramC <= 0.5 Then
-                        GramC = 0.5
-                    ElseIf GramC > 0.5 And GramC <= 0.75 Then
-                        GramC = 0.75
-                    ElseIf GramC > 0.75 And GramC < 1 Then
-                        GramC = 1
-                    End If
-                    gramCal = Math.Truncate(IPrice / BuyRatio(3)) + GramC
+                    rowPriceSum.Item("ปริมาณที่ซื้อ/ใช้") = strBuy
                 End If
-                CalPrice = BuyRatio(2) * gramCal
-            Else
-                CalPrice = 0
-            End If
-            TPrice = TPrice + CalPrice
-            PriceUnit = BuyRatio(2) & " บาท/" & BuyRatio(1)
 
-            PriceList.Add(strFoodCode)
-
-            rowPriceSum = TDS.Tables.Item("excelTable").NewRow()
-            rowPriceSum.Item("ชื่อวัตถุดิบ") = dr(4)
-            strPUnit = strPUnit.Trim
-            strBuy = ""
-            strArrayA = ""
-
-            If strPUnit = "" Then
-                rowPriceSum.Item("ปริมาณที่ซื้อ/ใช้") = "ยังไม่ได้ใส่ข้อมูล"
-            Else
-                ' This produces the bought-quantity text from the same scaled-up weight used for
-                ' the price.
-                weightCal = GramP / (BuyRatio(0) / 100)
-                UnitAmount = CDbl(BuyRatio(3))
-                If strPUnit = "กิโลกรัม" Or strPUnit = "กรัม" Then
-                    ' The weight in grams is split into whole kilograms plus a fraction rounded up
-                    ' to the next tenth of a kilogram. For example, 1234 g gives 1 kg and 0.234,
-                    ' which rounds to 0.3 and shows as 300 g.
-                    GramPer = Math.Truncate(weightCal / 1000)
-                    GramC = weightCal / 1000 - GramPer
-                    If GramC > 0 And GramC < 0.1 Then
-                        GramC = 0.1
+                ' Weights of 1000 g or more show as kilograms plus grams. Weights under 1 g keep two
+                ' decimals. Anything else, including 0, is rounded to whole grams.
+                If GramP > 999 Then
+                    GramPer = GramP / 1000
+                    strArrayE = GramPer.ToString("#########0.00").Split(".")
+                    gramCal = GetDecGram(strArrayE(1))
+                    If gramCal = 0 Then
+                        strBuy = (strArrayE(0) & " กิโลกรัม")
                     Else
-                        strArrayE = (Math.Truncate(GramC * 100) / 100).ToString("#0.00").Split(".")
-                        VolCal = CInt(strArrayE(1).Substring(0, 1))
-                        weightCal = VolCal / 10
-                        If Math.Round(GramC - weightCal, 9) > 0 Then
-                            GramC = weightCal + 0.1
-                        End If
+                        strBuy = (strArrayE(0) & " กิโลกรัม " & gramCal.ToString("###") & " กรัม")
                     End If
-                    ' A fraction that rounds up to a full kilogram is carried into the kilogram
-                    ' count. For example, 0.95 becomes 1.0, which becomes one more kilogram and 0
-                    ' g.
-                    If GramC = 1 Then
-                        GramPer = GramPer + GramC
-                        GramC = 0
-                    Else
-                        GramC = Math.Round(GramC * 1000)
-                    End If
-                    If GramPer > 0 And GramC > 0 Then
-                        strBuy = (GramPer.ToString & " กิโลกรัม " & GramC.ToString & " กรัม")
-                    ElseIf GramPer > 0 And GramC = 0 Then
-                        strBuy = (GramPer.ToString & " กิโลกรัม")
-                    ElseIf GramPer = 0 And GramC > 0 Then
-                        strBuy = (GramC.ToString & " กรัม")
-                    Else
-                        strBuy = ("ไม่ได้ใส่ข้อมูล")
-                    End If
+                ElseIf GramP > 0 And GramP < 1 Then
+                    strBuy = (GramP.ToString("0.00") & " กรัม")
                 Else
-                    ' Units that are not weights show whole packs plus a quarter fraction. A
-                    ' remainder above 0.75 counts as one more whole pack instead.
-                    GramPer = Math.Truncate(weightCal / UnitAmount)
-                    GramC = weightCal / UnitAmount - GramPer
-                    If GramC > 0 And GramC <= 0.25 Then
-                        strArrayA = ("1/4")
-                    ElseIf GramC > 0.25 And GramC <= 0.5 Then
-                        strArrayA = ("1/2")
-                    ElseIf GramC > 0.5 And GramC <= 0.75 Then
-                        strArrayA = ("3/4")
-                    ElseIf GramC > 0.75 And GramC < 1 Then
-                        GramPer = GramPer + 1
-                    End If
-                    If GramPer > 0 Then
-                        strBuy = (GramPer.ToString & " " & strArrayA & " " & strPUnit)
-                    Else
-                        strBuy = (strArrayA & " " & strPUnit)
-                    End If
+                    strBuy = (Math.Round(GramP).ToString & " กรัม")
                 End If
-                rowPriceSum.Item("ปริมาณที่ซื้อ/ใช้") = strBuy
-            End If
+                rowPriceSum.Item("น้ำหนักที่กิน") = strBuy
+                rowPriceSum.Item("ราคาที่ซื้อ") = CalPrice.ToString("#,###,##0.00")
+                rowPriceSum.Item("ราคา/หน่วย") = PriceUnit
+                TDS.Tables.Item("excelTable").Rows.Add(rowPriceSum)
 
-            ' Weights of 1000 g or more show as kilograms plus grams. Weights under 1 g keep two
-            ' decimals. Anything else, including 0, is rounded to whole grams.
-            If GramP > 999 Then
-                GramPer = GramP / 1000
-                strArrayE = GramPer.ToString("#########0.00").Split(".")
-                gramCal = GetDecGram(strArrayE(1))
-                If gramCal = 0 Then
-                    strBuy = (strArrayE(0) & " กิโลกรัม")
-                Else
-                    strBuy = (strArrayE(0) & " กิโลกรัม " & gramCal.ToString("###") & " กรัม")
-                End If
-            ElseIf GramP > 0 And GramP < 1 Then
-                strBuy = (GramP.ToString("0.00") & " กรัม")
-            Else
-                strBuy = (Math.Round(GramP).ToString & " กรัม")
-            End If
-            rowPriceSum.Item("น้ำหนักที่กิน") = strBuy
-            rowPriceSum.Item("ราคาที่ซื้อ") = CalPrice.ToString("#,###,##0.00")
-            rowPriceSum.Item("ราคา/หน่วย") = PriceUnit
-            TDS.Tables.Item("excelTable").Rows.Add(rowPriceSum)
+                NutrientList.Clear()
+                ' Nutrient values are added by position, so ReadNutrient2 must return them in
+                ' strCalMatch order, with no more entries than Matching has slots.
+                NutrientList = ReadNutrient2(GramP, strFoodCode)
 
-            NutrientList.Clear()
-            ' Nutrient values are added by position, so ReadNutrient2 must return them in
-            ' strCalMatch order, with no more entries than Matching has slots.
-            NutrientList = ReadNutrient2(GramP, strFoodCode)
+                For index = 0 To NutrientList.Count - 1
+                    Matching(index) += NutrientList(index)
+                    NAmount = NAmount + NutrientList(index)
+                Next index
+            End While
+            dr.Close()
 
-            For index = 0 To NutrientList.Count - 1
-                Matching(index) += NutrientList(index)
-                NAmount = NAmount + NutrientList(index)
+            PerPerson = TPrice / CDbl(txtPAmount.Text.Trim)
+
+            rowPriceSumPerPerson = TDS.Tables.Item("excelTable").NewRow()
+            rowPriceSumPerPerson.Item("ชื่อวัตถุดิบ") = "รวมซื้อ"
+            rowPriceSumPerPerson.Item("ปริมาณที่ซื้อ/ใช้") = ""
+            rowPriceSumPerPerson.Item("น้ำหนักที่กิน") = ""
+            rowPriceSumPerPerson.Item("ราคาที่ซื้อ") = TPrice.ToString("###,###,##0.00") & " บาท"
+            rowPriceSumPerPerson.Item("ราคา/หน่วย") = ""
+            TDS.Tables.Item("excelTable").Rows.Add(rowPriceSumPerPerson)
+
+            rowrowSumPerPerson = TDS.Tables.Item("excelTable").NewRow()
+            rowrowSumPerPerson.Item("ชื่อวัตถุดิบ") = "ค่าใช้จ่ายต่อหัว (" & txtPAmount.Text.Trim & " คน)"
+            rowrowSumPerPerson.Item("ปริมาณที่ซื้อ/ใช้") = ""
+            rowrowSumPerPerson.Item("น้ำหนักที่กิน") = ""
+            rowrowSumPerPerson.Item("ราคาที่ซื้อ") = PerPerson.ToString("#,###,##0.00") & " บาท"
+            rowrowSumPerPerson.Item("ราคา/หน่วย") = ""
+            TDS.Tables.Item("excelTable").Rows.Add(rowrowSumPerPerson)
+
+            ' Setting the binding to Nothing first drops the columns generated for the previous table.
+            DataGridView2.DataSource = Nothing
+            DataGridView2.DataSource = TDS.Tables.Item("excelTable")
+
+            strArrayR = {"ชื่อสารอาหาร", "ปริมาณที่ได้รับ", "%RDA", "สรุป"}
+            al.Clear()
+            For index = 0 To strArrayR.GetUpperBound(0)
+                al.Add(strArrayR(index))
             Next index
-        End While
-        dr.Close()
 
-        PerPerson = TPrice / CDbl(txtPAmount.Text.Trim)
+            NDS = CreateDataSet()
+            TAmount = TAmount / PAmount
 
-        rowPriceSumPerPerson = TDS.Tables.Item("excelTable").NewRow()
-        rowPriceSumPerPerson.Item("ชื่อวัตถุดิบ") = "รวมซื้อ"
-        rowPriceSumPerPerson.Item("ปริมาณที่ซื้อ/ใช้") = ""
-        rowPriceSumPerPerson.Item("น้ำหนักที่กิน") = ""
-        rowPriceSumPerPerson.Item("ราคาที่ซื้อ") = TPrice.ToString("###,###,##0.00") & " บาท"
-        rowPriceSumPerPerson.Item("ราคา/หน่วย") = ""
-        TDS.Tables.Item("excelTable").Rows.Add(rowPriceSumPerPerson)
+            ' Totals are divided by the serving count to give the intake per person. NAmount is only
+            ' used to skip this step when every nutrient is zero.
+            If NAmount > 0 Then
+                For index = 0 To Matching.Count - 1
+                    Matching(index) = Matching(index) / PAmount
+                Next index
+            End If
 
-        rowrowSumPerPerson = TDS.Tables.Item("excelTable").NewRow()
-        rowrowSumPerPerson.Item("ชื่อวัตถุดิบ") = "ค่าใช้จ่ายต่อหัว (" & txtPAmount.Text.Trim & " คน)"
-        rowrowSumPerPerson.Item("ปริมาณที่ซื้อ/ใช้") = ""
-        rowrowSumPerPerson.Item("น้ำหนักที่กิน") = ""
-        rowrowSumPerPerson.Item("ราคาที่ซื้อ") = PerPerson.ToString("#,###,##0.00") & " บาท"
-        rowrowSumPerPerson.Item("ราคา/หน่วย") = ""
-        TDS.Tables.Item("excelTable").Rows.Add(rowrowSumPerPerson)
+            RDAList = GetFoodRDA()
 
-        ' Setting the binding to Nothing first drops the columns generated for the previous table.
-        DataGridView2.DataSource = Nothing
-        DataGridView2.DataSource = TDS.Tables.Item("excelTable")
+            For index = 0 To RDAList.Count - 1
+                PrePrice = Matching(RDAMatch(index))
+                ' Intake is scaled so that meeting the full allowance scores 40. For example, 20
+                ' against an allowance of 50 gives 16.
+                PercentR = (PrePrice / RDAList(index)) * 40
 
-        strArrayR = {"ชื่อสารอาหาร", "ปริมาณที่ได้รับ", "%RDA", "สรุป"}
-        al.Clear()
-        For index = 0 To strArrayR.GetUpperBound(0)
-            al.Add(strArrayR(index))
-        Next index
-
-        NDS = CreateDataSet()
-        TAmount = TAmount / PAmount
-
-        ' Totals are divided by the serving count to give the intake per person. NAmount is only
-        ' used to skip this step when every nutrient is zero.
-        If NAmount > 0 Then
-            For index = 0 To Matching.Count - 1
-                Matching(index) = Matching(index) / PAmount
-            Next index
-        End If
-
-        RDAList = GetFoodRDA()
-
-        For index = 0 To RDAList.Count - 1
-            PrePrice = Matching(RDAMatch(index))
-            ' Intake is scaled so that meeting the full allowance scores 40. For example, 20
-            ' against an allowance of 50 gives 16.
-            PercentR = (PrePrice / RDAList(index)) * 40
-
-            If RDAList(index) > 0 Then
-                ' Below 35 is marked "x", and 35 up to but not including 45 is marked "/". From
-                ' 45, energy, protein, fat, carbohydrate and sodium are marked "o", and the rest
-                ' are marked "/".
-                If PercentR >= 0 And PercentR < 35 Then
-                    FPricePer = "x"
-                ElseIf PercentR < 0 Then
-                    FPricePer = "x"
-                ElseIf PercentR >= 35 And PercentR < 45 Then
-                    FPricePer = "/"
-                ElseIf PercentR >= 45 Then
-                    Select Case index
-                        Case 0, 1, 2, 3, 12
-                            FPricePer = "o"
-                        Case 4, 6, 7, 8, 9, 10, 11
-                            FPricePer = "/"
-                        Case Else
-                            FPricePer = "/"
-                    End Select
+                If RDAList(index) > 0 Then
+                    ' Below 35 is marked "x", and 35 up to but not including 45 is marked "/". From
+                    ' 45, energy, protein, fat, carbohydrate and sodium are marked "o", and the rest
+                    ' are marked "/".
+                    If PercentR >= 0 And PercentR < 35 Then
+                        FPricePer = "x"
+                    ElseIf PercentR < 0 Then
+                        FPricePer = "x"
+                    ElseIf PercentR >= 35 And PercentR < 45 Then
+                        FPricePer = "/"
+                    ElseIf PercentR >= 45 Then
+                        Select Case index
+                            Case 0, 1, 2, 3, 12
+                                FPricePer = "o"
+                            Case 4, 6, 7, 8, 9, 10, 11
+                                FPricePer = "/"
+                            Case Else
+                                FPricePer = "/"
+                        End Select
+                    Else
+                        FPricePer = "ผิดพลาด"
+                    End If
                 Else
-                    FPricePer = "ผิดพลาด"
+                    ' A nutrient with no positive allowance gets no summary mark.
+                    FPricePer = ""
                 End If
-            Else
-                ' A nutrient with no positive allowance gets no summary mark.
-                FPricePer = ""
-            End If
 
-            rowTemp = NDS.Tables.Item("excelTable").NewRow()
-            rowTemp.Item("ชื่อสารอาหาร") = NRDA(index)
-            ' Very small amounts get five decimals so they do not print as 0.00.
-            If PrePrice > 0 And PrePrice < 0.01 Then
-                rowTemp.Item("ปริมาณที่ได้รับ") = PrePrice.ToString("###,##0.00000")
-            Else
-                rowTemp.Item("ปริมาณที่ได้รับ") = PrePrice.ToString("###,##0.00")
-            End If
-            rowTemp.Item("%RDA") = PercentR.ToString("###,##0.00")
-            rowTemp.Item("สรุป") = FPricePer
-            NDS.Tables.Item("excelTable").Rows.Add(rowTemp)
-        Next index
+                rowTemp = NDS.Tables.Item("excelTable").NewRow()
+                rowTemp.Item("ชื่อสารอาหาร") = NRDA(index)
+                ' Very small amounts get five decimals so they do not print as 0.00.
+                If PrePrice > 0 And PrePrice < 0.01 Then
+                    rowTemp.Item("ปริมาณที่ได้รับ") = PrePrice.ToString("###,##0.00000")
+                Else
+                    rowTemp.Item("ปริมาณที่ได้รับ") = PrePrice.ToString("###,##0.00")
+                End If
+                rowTemp.Item("%RDA") = PercentR.ToString("###,##0.00")
+                rowTemp.Item("สรุป") = FPricePer
+                NDS.Tables.Item("excelTable").Rows.Add(rowTemp)
+            Next index
 
-        MyConn.Close()
+        Finally
+            MyConn.Close()
+        End Try
         lblSource.Text &= SourceT
         DataGridView5.DataSource = Nothing
         DataGridView5.DataSource = NDS.Tables.Item("excelTable")

@@ -62,204 +62,207 @@ Partial Public Class Form1
 
         Dim formulaDataset As DataSet = CreateDataSet()
         Dim excelDataSet As DataSet = CreateDataSet()
-        '======================================================
+        Try
+            '======================================================
 
-        strSQL = "select recipe_code from recipe_prep where pdate =?"
-        myCom = New OleDbCommand(strSQL, myconn)
-        myCom.Parameters.Add(New OleDbParameter("pdate", GetBCDate(lblShowFormulaDate.Text)))
-        myDR = myCom.ExecuteReader
-        listOfRecipeCode.Clear()
-        While (myDR.Read())
-            If myDR(0) IsNot DBNull.Value Then listOfRecipeCode.Add(myDR(0))
-        End While
-        myDR.Close()
-        ' Must exit here when the day has no recipes. With an empty list, the Substring below
-        ' would cut off the "(" and the IN clause would be malformed.
-        If listOfRecipeCode.Count < 1 Then
-            MsgBox("ไม่มีสูตรอาหารที่จัดเตรียมไว้ในวันที่ " & lblShowFormulaDate.Text & " เลย")
-            myconn.Close()
-            Exit Sub
-        End If
-
-        strSQL = "select distinct code from recipe_composition where "
-        strCon = " recipe_code in ("
-        For i = 0 To listOfRecipeCode.Count - 1
-            ' Codes are written into the SQL unquoted, so the IN list is valid only while recipe
-            ' codes are numeric.
-            strCon &= listOfRecipeCode(i) & ","
-        Next
-        strCon = strCon.Substring(0, strCon.Length - 1) & ")"
-        strSQL &= strCon
-        myCom = New OleDbCommand(strSQL, myconn)
-        myDR = myCom.ExecuteReader
-        listOfPrepComposition.Clear()
-        While (myDR.Read())
-            If myDR(0) IsNot DBNull.Value Then listOfPrepComposition.Add(myDR(0))
-        End While
-        myDR.Close()
-        TotalMoney = 0.0
-        PerGroupMoney = 0.0
-
-        For xi As Integer = 0 To listOfPrepComposition.Count - 1
-            ' strCon is reused so each ingredient's rows come only from the day's recipes. Its
-            ' values are literals, so the single ? is the ingredient code.
-            strSQL = "select  code,amount_gm,recipe_code from recipe_composition where code=? and " & strCon
+            strSQL = "select recipe_code from recipe_prep where pdate =?"
             myCom = New OleDbCommand(strSQL, myconn)
-            myCom.Parameters.Add(New OleDbParameter("code", listOfPrepComposition(xi)))
+            myCom.Parameters.Add(New OleDbParameter("pdate", GetBCDate(lblShowFormulaDate.Text)))
             myDR = myCom.ExecuteReader
-            ' From here on, listOfRecipeCode holds ingredient codes, not recipe codes. strCon was
-            ' built earlier and still carries the recipe list.
-            listOfRecipeCode.Clear() ' temparory copy code
-            listOfCompositionWeight.Clear() ' temparory copy amount_gm
-            arr_formula_detail.Clear() ' temparory copy recipe_code
-            While (myDR.Read()) ' get data from db and put in listOfRecipeCode, listOfCompositionWeight and arr_formula_detail
-
-                ' The three lists are read by the same index below. They stay paired only while
-                ' every row has all three columns non-null.
+            listOfRecipeCode.Clear()
+            While (myDR.Read())
                 If myDR(0) IsNot DBNull.Value Then listOfRecipeCode.Add(myDR(0))
-                If myDR(1) IsNot DBNull.Value Then listOfCompositionWeight.Add(myDR(1))
-                If myDR(2) IsNot DBNull.Value Then arr_formula_detail.Add(myDR(2))
             End While
             myDR.Close()
-            RecipeDateCost = 0.0
-            WeightQuan = 0.0
-            group_xi = 0
-            Uom = ""
+            ' Must exit here when the day has no recipes. With an empty list, the Substring below
+            ' would cut off the "(" and the IN clause would be malformed.
+            If listOfRecipeCode.Count < 1 Then
+                MsgBox("ไม่มีสูตรอาหารที่จัดเตรียมไว้ในวันที่ " & lblShowFormulaDate.Text & " เลย")
+                myconn.Close()
+                Exit Sub
+            End If
 
-            myrow = formulaDataset.Tables("excelTable").NewRow
-            myrow.Item(FoodArr(0)) = GetThaiName(listOfPrepComposition(xi))
-
+            strSQL = "select distinct code from recipe_composition where "
+            strCon = " recipe_code in ("
             For i = 0 To listOfRecipeCode.Count - 1
-                ' Scales the recipe's amount from the number of persons it is written for to the
-                ' diners entered. For example, 200 g for 4 persons with 10 diners gives 500 g.
-                tmp_xi = GetNPerson(GetRecipeName(arr_formula_detail(i)))
-                FoodWeightArr = GetBuyRatio(listOfRecipeCode(i), 0, 1)
-                ' An empty first field means no percentage adjustment. Otherwise the weight is
-                ' divided by that percentage, so 500 g at 80 becomes 625 g.
-                If (FoodWeightArr(0).ToString = "") Then
-                    PerWeight = listOfCompositionWeight(i) * CDbl(txtPAmount.Text) / tmp_xi
-                Else
-                    PerWeight = listOfCompositionWeight(i) * CDbl(txtPAmount.Text) / tmp_xi / (FoodWeightArr(0) / 100)
-                End If
-                ' WeightQuan sums the unrounded weights for the display column. The cost below
-                ' uses per-recipe rounded units, so the two can round differently.
-                WeightQuan += PerWeight
-                PerGroupMoney += PerWeight
-                ' Every row here has the same ingredient code, so the unit, price and unit size
-                ' are the same on each pass.
-                Uom = FoodWeightArr(1)
-                Ratio = FoodWeightArr(2)
-                Unit_amount = FoodWeightArr(3)
-                    '----------------------------------------------------------------
-
-                    If (Uom = "กิโลกรัม" Or Uom = "กรัม") Then
-                        ' get Amount by gm ของมันมันหลังจุดทศนิยม
-                    Truncate = PerWeight / FoodWeightArr(3) - Math.Truncate(PerWeight / FoodWeightArr(3))
-                    ' Weight units round the fraction up to the next tenth, with any nonzero
-                    ' fraction becoming at least 0.1. For example, 2.34 becomes 2.4, 2.05 becomes
-                    ' 2.1, and 2.96 becomes 3.0.
-                    If Truncate > 0 And Truncate < 0.1 Then
-                        Truncate = 0.1
-                    Else
-                        Dim S() As String = (Math.Truncate(Truncate * 100) / 100).ToString("#0.00").Split(".")
-                        gm_xi = S(1).Substring(0, 1)
-                        tmp_Truncate = gm_xi / 10
-                        If Math.Round(Truncate - tmp_Truncate, 9) > 0.0 Then Truncate = tmp_Truncate + 0.1
-                    End If
-                    ' get fix amount in gm
-                    PerWeight = Math.Truncate(PerWeight / FoodWeightArr(3)) + Truncate
-                Else
-                    Truncate = PerWeight / FoodWeightArr(3) - Math.Truncate(PerWeight / FoodWeightArr(3))
-                    ' Other units round the fraction up to the next quarter. For example, 1.3
-                    ' becomes 1.5 and 1.8 becomes 2. A whole number stays as it is.
-                    If Truncate > 0 And Truncate <= 0.25 Then
-                        Truncate = 0.25
-                    ElseIf Truncate > 0.25 And Truncate <= 0.5 Then
-                        Truncate = 0.5
-                    ElseIf Truncate > 0.5 And Truncate <= 0.75 Then
-                        Truncate = 0.75
-                    ElseIf Truncate > 0.75 And Truncate < 1 Then
-                        Truncate = 1
-                    End If
-                    PerWeight = Math.Truncate(PerWeight / FoodWeightArr(3)) + Truncate
-
-                End If
-                    ' Turns the rounded unit count into money using the price per unit. From here
-                    ' PerWeight holds a cost.
-                    PerWeight *= FoodWeightArr(2)
-                RecipeDateCost += PerWeight
-                TotalMoney += PerWeight
+                ' Codes are written into the SQL unquoted, so the IN list is valid only while recipe
+                ' codes are numeric.
+                strCon &= listOfRecipeCode(i) & ","
             Next
-            strReplace = ""
-            If Uom = "กิโลกรัม" Or Uom = "กรัม" Then
+            strCon = strCon.Substring(0, strCon.Length - 1) & ")"
+            strSQL &= strCon
+            myCom = New OleDbCommand(strSQL, myconn)
+            myDR = myCom.ExecuteReader
+            listOfPrepComposition.Clear()
+            While (myDR.Read())
+                If myDR(0) IsNot DBNull.Value Then listOfPrepComposition.Add(myDR(0))
+            End While
+            myDR.Close()
+            TotalMoney = 0.0
+            PerGroupMoney = 0.0
 
-                    ' The total is taken as grams and split into kilograms and a fraction rounded
-                    ' up to the next 100 g. For example, 2340 becomes "2 กิโลกรัม 400 กรัม".
-                    gm_amount = Math.Truncate(WeightQuan / 1000)
-                    Truncate = WeightQuan / 1000 - gm_amount
+            For xi As Integer = 0 To listOfPrepComposition.Count - 1
+                ' strCon is reused so each ingredient's rows come only from the day's recipes. Its
+                ' values are literals, so the single ? is the ingredient code.
+                strSQL = "select  code,amount_gm,recipe_code from recipe_composition where code=? and " & strCon
+                myCom = New OleDbCommand(strSQL, myconn)
+                myCom.Parameters.Add(New OleDbParameter("code", listOfPrepComposition(xi)))
+                myDR = myCom.ExecuteReader
+                ' From here on, listOfRecipeCode holds ingredient codes, not recipe codes. strCon was
+                ' built earlier and still carries the recipe list.
+                listOfRecipeCode.Clear() ' temparory copy code
+                listOfCompositionWeight.Clear() ' temparory copy amount_gm
+                arr_formula_detail.Clear() ' temparory copy recipe_code
+                While (myDR.Read()) ' get data from db and put in listOfRecipeCode, listOfCompositionWeight and arr_formula_detail
 
-                    If Truncate > 0 And Truncate < 0.1 Then
-                        Truncate = 0.1
+                    ' The three lists are read by the same index below. They stay paired only while
+                    ' every row has all three columns non-null.
+                    If myDR(0) IsNot DBNull.Value Then listOfRecipeCode.Add(myDR(0))
+                    If myDR(1) IsNot DBNull.Value Then listOfCompositionWeight.Add(myDR(1))
+                    If myDR(2) IsNot DBNull.Value Then arr_formula_detail.Add(myDR(2))
+                End While
+                myDR.Close()
+                RecipeDateCost = 0.0
+                WeightQuan = 0.0
+                group_xi = 0
+                Uom = ""
+
+                myrow = formulaDataset.Tables("excelTable").NewRow
+                myrow.Item(FoodArr(0)) = GetThaiName(listOfPrepComposition(xi))
+
+                For i = 0 To listOfRecipeCode.Count - 1
+                    ' Scales the recipe's amount from the number of persons it is written for to the
+                    ' diners entered. For example, 200 g for 4 persons with 10 diners gives 500 g.
+                    tmp_xi = GetNPerson(GetRecipeName(arr_formula_detail(i)))
+                    FoodWeightArr = GetBuyRatio(listOfRecipeCode(i), 0, 1)
+                    ' An empty first field means no percentage adjustment. Otherwise the weight is
+                    ' divided by that percentage, so 500 g at 80 becomes 625 g.
+                    If (FoodWeightArr(0).ToString = "") Then
+                        PerWeight = listOfCompositionWeight(i) * CDbl(txtPAmount.Text) / tmp_xi
                     Else
-                        Dim S() As String = (Math.Truncate(Truncate * 100) / 100).ToString("#0.00").Split(".")
-                        gm_xi = S(1).Substring(0, 1)
-                        tmp_Truncate = gm_xi / 10
-                        If Math.Round(Truncate - tmp_Truncate, 9) > 0.0 Then Truncate = tmp_Truncate + 0.1
+                        PerWeight = listOfCompositionWeight(i) * CDbl(txtPAmount.Text) / tmp_xi / (FoodWeightArr(0) / 100)
                     End If
-                    ' A fraction that rounds up to a full kilogram is carried into the kilogram
-                    ' count. For example, 2960 becomes 3 kg with no gram part.
-                    If Truncate = 1 Then
-                        gm_amount += Truncate
-                        Truncate = 0
+                    ' WeightQuan sums the unrounded weights for the display column. The cost below
+                    ' uses per-recipe rounded units, so the two can round differently.
+                    WeightQuan += PerWeight
+                    PerGroupMoney += PerWeight
+                    ' Every row here has the same ingredient code, so the unit, price and unit size
+                    ' are the same on each pass.
+                    Uom = FoodWeightArr(1)
+                    Ratio = FoodWeightArr(2)
+                    Unit_amount = FoodWeightArr(3)
+                        '----------------------------------------------------------------
+
+                        If (Uom = "กิโลกรัม" Or Uom = "กรัม") Then
+                            ' get Amount by gm ของมันมันหลังจุดทศนิยม
+                        Truncate = PerWeight / FoodWeightArr(3) - Math.Truncate(PerWeight / FoodWeightArr(3))
+                        ' Weight units round the fraction up to the next tenth, with any nonzero
+                        ' fraction becoming at least 0.1. For example, 2.34 becomes 2.4, 2.05 becomes
+                        ' 2.1, and 2.96 becomes 3.0.
+                        If Truncate > 0 And Truncate < 0.1 Then
+                            Truncate = 0.1
+                        Else
+                            Dim S() As String = (Math.Truncate(Truncate * 100) / 100).ToString("#0.00").Split(".")
+                            gm_xi = S(1).Substring(0, 1)
+                            tmp_Truncate = gm_xi / 10
+                            If Math.Round(Truncate - tmp_Truncate, 9) > 0.0 Then Truncate = tmp_Truncate + 0.1
+                        End If
+                        ' get fix amount in gm
+                        PerWeight = Math.Truncate(PerWeight / FoodWeightArr(3)) + Truncate
                     Else
-                        Truncate = Math.Round(Truncate * 1000)
+                        Truncate = PerWeight / FoodWeightArr(3) - Math.Truncate(PerWeight / FoodWeightArr(3))
+                        ' Other units round the fraction up to the next quarter. For example, 1.3
+                        ' becomes 1.5 and 1.8 becomes 2. A whole number stays as it is.
+                        If Truncate > 0 And Truncate <= 0.25 Then
+                            Truncate = 0.25
+                        ElseIf Truncate > 0.25 And Truncate <= 0.5 Then
+                            Truncate = 0.5
+                        ElseIf Truncate > 0.5 And Truncate <= 0.75 Then
+                            Truncate = 0.75
+                        ElseIf Truncate > 0.75 And Truncate < 1 Then
+                            Truncate = 1
+                        End If
+                        PerWeight = Math.Truncate(PerWeight / FoodWeightArr(3)) + Truncate
+
                     End If
-                    If gm_amount > 0 And Truncate > 0 Then
-                        displayWeight = gm_amount.ToString & " กิโลกรัม " & Truncate.ToString & " กรัม"
-                    ElseIf gm_amount > 0 And Truncate = 0 Then
-                        displayWeight = gm_amount.ToString & " กิโลกรัม"
-                    ElseIf gm_amount = 0 And Truncate > 0 Then
-                        displayWeight = Truncate.ToString & " กรัม"
+                        ' Turns the rounded unit count into money using the price per unit. From here
+                        ' PerWeight holds a cost.
+                        PerWeight *= FoodWeightArr(2)
+                    RecipeDateCost += PerWeight
+                    TotalMoney += PerWeight
+                Next
+                strReplace = ""
+                If Uom = "กิโลกรัม" Or Uom = "กรัม" Then
+
+                        ' The total is taken as grams and split into kilograms and a fraction rounded
+                        ' up to the next 100 g. For example, 2340 becomes "2 กิโลกรัม 400 กรัม".
+                        gm_amount = Math.Truncate(WeightQuan / 1000)
+                        Truncate = WeightQuan / 1000 - gm_amount
+
+                        If Truncate > 0 And Truncate < 0.1 Then
+                            Truncate = 0.1
+                        Else
+                            Dim S() As String = (Math.Truncate(Truncate * 100) / 100).ToString("#0.00").Split(".")
+                            gm_xi = S(1).Substring(0, 1)
+                            tmp_Truncate = gm_xi / 10
+                            If Math.Round(Truncate - tmp_Truncate, 9) > 0.0 Then Truncate = tmp_Truncate + 0.1
+                        End If
+                        ' A fraction that rounds up to a full kilogram is carried into the kilogram
+                        ' count. For example, 2960 becomes 3 kg with no gram part.
+                        If Truncate = 1 Then
+                            gm_amount += Truncate
+                            Truncate = 0
+                        Else
+                            Truncate = Math.Round(Truncate * 1000)
+                        End If
+                        If gm_amount > 0 And Truncate > 0 Then
+                            displayWeight = gm_amount.ToString & " กิโลกรัม " & Truncate.ToString & " กรัม"
+                        ElseIf gm_amount > 0 And Truncate = 0 Then
+                            displayWeight = gm_amount.ToString & " กิโลกรัม"
+                        ElseIf gm_amount = 0 And Truncate > 0 Then
+                            displayWeight = Truncate.ToString & " กรัม"
+                        Else
+                            displayWeight = "ไม่ได้ใส่ข้อมูล"
+                        End If
                     Else
-                        displayWeight = "ไม่ได้ใส่ข้อมูล"
-                    End If
-                Else
-                    gm_amount = Math.Truncate(WeightQuan / Unit_amount) 'ของมันมัน
-                    Truncate = WeightQuan / Unit_amount - gm_amount ' ของมันมันหลังจุดทศนิยม
-                    'ปัดเศษ ทศนิยม เป็น 1/4 หรือ 1/2 
-                    If Truncate > 0 And Truncate <= 0.25 Then
-                        strReplace = "1/4"
-                    ElseIf Truncate > 0.25 And Truncate <= 0.5 Then
-                        strReplace = "1/2"
-                    ElseIf Truncate > 0.5 And Truncate <= 0.75 Then
-                        strReplace = "3/4"
-                    ElseIf Truncate > 0.75 And Truncate < 1 Then
-                        gm_amount += 1
-                    End If
-                    'สร้าง รูปแบบการแสดงผล
-                    If gm_amount > 0 Then
-                        displayWeight = gm_amount.ToString & " " & strReplace & " " & Uom
-                    Else
+                        gm_amount = Math.Truncate(WeightQuan / Unit_amount) 'ของมันมัน
+                        Truncate = WeightQuan / Unit_amount - gm_amount ' ของมันมันหลังจุดทศนิยม
+                        'ปัดเศษ ทศนิยม เป็น 1/4 หรือ 1/2 
+                        If Truncate > 0 And Truncate <= 0.25 Then
+                            strReplace = "1/4"
+                        ElseIf Truncate > 0.25 And Truncate <= 0.5 Then
+                            strReplace = "1/2"
+                        ElseIf Truncate > 0.5 And Truncate <= 0.75 Then
+                            strReplace = "3/4"
+                        ElseIf Truncate > 0.75 And Truncate < 1 Then
+                            gm_amount += 1
+                        End If
+                        'สร้าง รูปแบบการแสดงผล
+                        If gm_amount > 0 Then
+                            displayWeight = gm_amount.ToString & " " & strReplace & " " & Uom
+                        Else
                    
-                        displayWeight = strReplace & " " & Uom
+                            displayWeight = strReplace & " " & Uom
+                        End If
                     End If
-                End If
-            myrow.Item(FoodArr(1)) = displayWeight
-                myrow.Item(FoodArr(2)) = RecipeDateCost.ToString("#,###,##0.00")
-                myrow.Item(FoodArr(3)) = Ratio.ToString("#,###,##0.00") & "/" & Uom
+                myrow.Item(FoodArr(1)) = displayWeight
+                    myrow.Item(FoodArr(2)) = RecipeDateCost.ToString("#,###,##0.00")
+                    myrow.Item(FoodArr(3)) = Ratio.ToString("#,###,##0.00") & "/" & Uom
+                    formulaDataset.Tables("excelTable").Rows.Add(myrow)
+            Next
+            ' The totals row is appended last. The grid scrolls to the last row so the total is
+            ' visible.
+            myrow = formulaDataset.Tables("excelTable").NewRow
+                myrow.Item(FoodArr(0)) = "รวมเงิน"
+                myrow.Item(FoodArr(1)) = ""
+                myrow.Item(FoodArr(2)) = TotalMoney.ToString("###,###,##0.00")
+                myrow.Item(FoodArr(3)) = ""
+
+
                 formulaDataset.Tables("excelTable").Rows.Add(myrow)
-        Next
-        ' The totals row is appended last. The grid scrolls to the last row so the total is
-        ' visible.
-        myrow = formulaDataset.Tables("excelTable").NewRow
-            myrow.Item(FoodArr(0)) = "รวมเงิน"
-            myrow.Item(FoodArr(1)) = ""
-            myrow.Item(FoodArr(2)) = TotalMoney.ToString("###,###,##0.00")
-            myrow.Item(FoodArr(3)) = ""
-
-
-            formulaDataset.Tables("excelTable").Rows.Add(myrow)
-        myconn.Close()
+        Finally
+            myconn.Close()
+        End Try
 
         '=========================UPDATE เมนูอาหาร
         DisplayWeeklyFood(lblShowFormulaDate.Text, lblShowFormulaDate.Text)

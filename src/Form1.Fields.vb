@@ -27,7 +27,7 @@ Partial Public Class Form1
     ''' C:\Apps\tool.exe gives "C:\Apps\". AppPath keeps that text, so appending to it again would
     ''' lengthen any path built from it later.
     ''' </summary>
-    Dim DBNameP As String = AppPath.Append(String.Format("{0}\{1}", Path.GetDirectoryName(Application.ExecutablePath), "")).ToString()         '(2)
+    Dim DBNameP As String = AppPath.Append(String.Format("{0}\{1}", Path.GetDirectoryName(Application.ExecutablePath), "")).ToString()
     ''' <summary>
     ''' This relies on DBNameP ending in a backslash, so the database is looked for beside the
     ''' executable. For example, it becomes "C:\Apps\food_recipe.mdb".

@@ -10,8 +10,6 @@ Partial Public Class Form1
     End Sub
 
     Private Sub btnFoodListing_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFoodListing.Click
-        Dim iTmp As Integer
-
         DataGridView2.DataSource = Nothing
         DataGridView5.DataSource = Nothing
         DataGridView6.Rows.Clear()
@@ -26,7 +24,7 @@ Partial Public Class Form1
     ''' refill. Recipe_Type needs at least as many entries as Recipe_Name.
     ''' </summary>
     Private Sub DisplayFoodList(ByVal Recipe_Name As System.Collections.ArrayList, ByVal Recipe_Type As System.Collections.ArrayList)
-        Dim i, j, k As Integer
+        Dim i, j As Integer
         Dim aDrinkDefault() As String
 
         aDrinkDefault = {"นมพาสเจอร์ไรส์, รสจืด"}
@@ -110,13 +108,8 @@ Partial Public Class Form1
         Dim strSearch As String
         Dim eStartDate As Date
         Dim eEndDate As Date
-        Dim d As Date
-        Dim IDayOfWeek As Integer
-        Dim IDateDiff As Integer
         Dim drow As DataRow
         Dim dsRecipeCode As DataSet
-        Dim aExcelCap() As String
-        Dim dtmStartDateSrching As String
         Dim dtmEndDateSrching As String
         Dim strStartDate As String
         Dim strEndDate As String
@@ -241,7 +234,6 @@ Partial Public Class Form1
         Dim IDayOfWeekA As Integer
         Dim eStartDate As Date
         Dim eEndDate As Date
-        Dim d As Date
         Dim IDateDiff As Integer
         Dim drow As DataRow
         Dim dsRecipeCode As DataSet

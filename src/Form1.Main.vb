@@ -2,12 +2,6 @@ Imports System
 Imports System.Data.OleDb
 Imports Microsoft.Win32
 
-Imports food_management.Form1
-Imports food_management.module1
-Imports food_management.frmPrepFood
-Imports food_management.WorksheetM
-Imports food_management.FormulaDesc
-
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 

@@ -18,18 +18,14 @@ Partial Public Class Form1
         FoodWeightArr = New ArrayList
         listOfCompositionWeight = New ArrayList
         arr_formula_detail = New ArrayList
-        Dim tmpComposition, tmp_formula_detail As String
-        Dim displayComposition, displayWeight As String
-        Dim myDA As OleDbDataAdapter
+        Dim displayWeight As String
         Dim myDR As OleDbDataReader
         Dim myCom As OleDbCommand
-        Dim PerWeight, WeightQuan, RecipeDateCost, tmpCost As Double
-        Dim TotalMoney, PerGroupMoney, CostAmount As Double
-        Dim gm_amount, tmp_cost, PerCost, Unit_amount As Double
-        Dim ybp_th As Integer
-        Dim tmp, Truncate, tmp2, tmp_Truncate, tmp2_Truncate As Double
+        Dim PerWeight, WeightQuan, RecipeDateCost As Double
+        Dim TotalMoney, PerGroupMoney As Double
+        Dim gm_amount, Unit_amount As Double
+        Dim Truncate, tmp_Truncate As Double
         Dim group_xi, gm_xi, tmp_xi As Integer
-        Dim FoodCode As String
         Dim Ratio As Double
         Dim Uom As String
         Dim FoodArr(3) As String
@@ -39,9 +35,6 @@ Partial Public Class Form1
         FoodArr(3) = "ราคา/หน่วย"
 
 
-        Dim Cell As DataGridViewTextBoxCell
-        Dim CellCheckBox As DataGridViewCheckBoxCell
-        Dim tmpDate As Date
         Try
             ' Only checks that the diner count parses. The value is parsed again for each row
             ' below, and this variable is reused for scaled weights and then costs.
@@ -54,7 +47,7 @@ Partial Public Class Form1
         Dim myconn As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; JET OLEDB:Database password=YOUR_DB_PASSWORD;Data Source=" & DBNameA)
 
         myconn.Open()
-        Dim strSQL, name, strReplace, strCon, FoodCodeS() As String 'ใช้เก็บ case ของแต่ละ recipe code
+        Dim strSQL, strReplace, strCon As String 'ใช้เก็บ case ของแต่ละ recipe code
         al.Clear()
         For i = 0 To FoodArr.GetUpperBound(0)
             al.Add(FoodArr(i))
@@ -304,9 +297,8 @@ tailer1:
         Dim myCom As OleDbCommand
         Dim myconn As OleDbConnection
         Dim myDR As OleDbDataReader
-        Dim bSuccess1, bSuccess2, bSuccess3, bSuccess4, strSQL As String
-        Dim count2 As Integer
-        Dim xi_e, xi_g, xi_d, xi_m, i As Integer
+        Dim strSQL As String
+        Dim xi_e, xi_g, xi_d, xi_m As Integer
         Dim Selection As Integer
 
         ' ========================================

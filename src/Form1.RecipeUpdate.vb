@@ -402,7 +402,6 @@ Partial Public Class Form1
         Dim AllNutrient As New ArrayList
         Dim MyConn As OleDb.OleDbConnection
         Dim cmo As OleDb.OleDbCommand
-        Dim strSQL As String
         ' Reader columns are read by index below, so this order is the order of the returned list.
         Dim str() As String = {"Cal", "Prot", "Fat", "Carb", "Na", "K", "Ca", _
                                 "Mg", "P", "Fe", "Cu", "Mn", "Zn", "Co", "B1", _

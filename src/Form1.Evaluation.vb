@@ -13,22 +13,21 @@ Partial Public Class Form1
             MsgBox("กรุณาใส่ข้อมูลส่วนประกอบอาหารก่อนครับ")
             Exit Sub
         End If
-        Dim anares, gerd, walanase As ArrayList
+        Dim foodNames, rdaValues, nutrients As ArrayList
         Dim CalR As New ArrayList
-        walanase = New ArrayList
-        anares = New ArrayList
-        gerd = New ArrayList
+        nutrients = New ArrayList
+        foodNames = New ArrayList
+        rdaValues = New ArrayList
 
-        Dim rdakonta As Double
+        Dim gramsPerPerson As Double
         Dim foodamntArrGram As Double()
-        Dim petet, porty, sumenergy, potuel, sumgram, nan, PPPf As Double
+        Dim nutrientSum, persons, grams, sumgram, amountPerPerson, percentRDA As Double
         Dim i, i2 As Integer
 
         Dim dsNutritionsRDA As DataSet 'DataSet of nutrition&RDA
-        Dim foodNameAllArr, KanomName As String()
+        Dim foodNameAllArr As String()
         Dim foodunitArr, foodamntArr As String()
         Dim testSign As String
-        Dim noFood, foodMainArr As String()
         Dim aMainRow As DataRow
 
         Dim HorSubArr() As String = {"Cal", "Prot", "Fat", "Carb", "Na", "K", "Ca", "Mg", "P", "Fe", "Cu", "Mn", "Zn", "Co", "B1", "Moist", "Ash", "Fiber", "choles", "Se", "Iodine", "VitA", "VitC", "VitB2"}
@@ -36,7 +35,7 @@ Partial Public Class Form1
 
         ' Maps each HorMainArr2 row to its HorSubArr slot, e.g. row 4 to 17 (Fiber) and row 12 to
         ' 4 (Na). Both arrays must keep the same length and order, and GetFoodRDA must return its
-        ' values in this row order, since the loop below runs to gerd.Count.
+        ' values in this row order, since the loop below runs to rdaValues.Count.
         Dim MainIndex() As Integer = {0, 1, 2, 3, 17, 21, 14, 23, 22, 6, 9, 20, 4, 12}
 
         Dim HorMainArr As String() = {"ชื่อสารอาหาร", "ปริมาณที่ได้รับ", "%RDA", "สรุป"}
@@ -59,10 +58,7 @@ Partial Public Class Form1
         ' Thirty slots, one per input row.
         ReDim foodNameAllArr(29)
         ReDim foodamntArr(29)
-        ReDim noFood(29)
-        ReDim foodMainArr(29)
         ReDim foodunitArr(29)
-        ReDim KanomName(29)
         ReDim foodamntArrGram(29)
 
         foodNameAllArr(0) = txtFN1.Text
@@ -163,52 +159,49 @@ Partial Public Class Form1
         ' not caught here.
         For j As Integer = 0 To foodunitArr.GetUpperBound(0)
             If foodunitArr(j).Trim <> "" Then
-                potuel = CDbl(foodunitArr(j)) * 1000
+                grams = CDbl(foodunitArr(j)) * 1000
                 If foodamntArr(j).Trim <> "" Then
-                    potuel += CDbl(foodamntArr(j))
+                    grams += CDbl(foodamntArr(j))
                 End If
             Else
-                potuel = 0
+                grams = 0
                 If foodamntArr(j).Trim <> "" Then
-                    potuel = CDbl(foodamntArr(j))
+                    grams = CDbl(foodamntArr(j))
                 End If
             End If
-            foodamntArrGram(j) = potuel
+            foodamntArrGram(j) = grams
         Next
 
-        sumenergy = 0
         sumgram = 0
-        porty = 0
+        nutrientSum = 0
 
-        petet = CDbl(TxtNPerson.Text.Trim)
-        ' sumenergy ends up holding only the person count.
-        sumenergy += petet
+        persons = CDbl(TxtNPerson.Text.Trim)
 
-        anares.Clear()
+        foodNames.Clear()
         For i = 0 To foodNameAllArr.GetUpperBound(0)
             If foodNameAllArr(i).Trim <> "" Then
-                anares.Add(foodNameAllArr(i))
+                foodNames.Add(foodNameAllArr(i))
             End If
         Next
 
-        ' Amounts are taken by the name's position in the compacted anares list, not by its input
+        ' Amounts are taken by the name's position in the compacted foodNames list, not by its input
         ' row, so names are expected in consecutive rows starting from the first.
-        For i = 0 To anares.Count - 1
+        For i = 0 To foodNames.Count - 1
             sumgram += foodamntArrGram(i)
-            walanase.Clear()
-            walanase = ReadNutrient2(foodamntArrGram(i), CStr(anares(i)))
-            For j As Integer = 0 To walanase.Count - 1
-                CalR(j) += walanase(j)
-                ' porty is only tested for being above zero.
-                porty += walanase(j)
+            nutrients.Clear()
+            nutrients = ReadNutrient2(foodamntArrGram(i), CStr(foodNames(i)))
+            For j As Integer = 0 To nutrients.Count - 1
+                CalR(j) += nutrients(j)
+                ' nutrientSum is only tested for being above zero.
+                nutrientSum += nutrients(j)
             Next
         Next
 
         ' Grams per person; e.g. 3000 g for 12 persons gives 250. TxtNPerson must hold a number,
         ' and zero gives Infinity or NaN because the division is on Doubles.
-        rdakonta = sumgram / sumenergy ' %energy from 1 peple calculate
+        gramsPerPerson = sumgram / persons
 
-        If porty > 0 Then
+        If nutrientSum > 0 Then
             For i2 = 0 To CalR.Count - 1
                 ' Turns each total into an amount per 100 g of all entered food; e.g. 100 over 500
                 ' g gives 20. Skipped when every nutrient summed to zero.
@@ -216,27 +209,27 @@ Partial Public Class Form1
             Next
         End If
 
-        gerd = GetFoodRDA() 'Controll of nutrition
+        rdaValues = GetFoodRDA() 'Controll of nutrition
         Dim ipass As Integer
-        For ipass = 0 To gerd.Count - 1
+        For ipass = 0 To rdaValues.Count - 1
 
             ' CalR holds amounts per 100 g of the whole mix, so multiplying by grams per person
             ' and dividing by 100 gives the amount per person; e.g. 20 per 100 g at 250 g per
             ' person gives 50. MainIndex picks the HorSubArr slot for this row.
-            nan = (CalR(MainIndex(ipass)) * rdakonta) / 100 'Nutrition value
+            amountPerPerson = (CalR(MainIndex(ipass)) * gramsPerPerson) / 100 'Nutrition value
             ' The ratio of the received amount to the reference value from GetFoodRDA is
             ' multiplied by 40; e.g. 50 received against 100 gives 20. With a zero reference the
             ' Double division gives Infinity or NaN instead of throwing, and the check below
             ' leaves the flag blank.
-            PPPf = (nan / gerd(ipass)) * 40  ' PPPf = Pro%RDA
-            If gerd(ipass) > 0 Then
-                If PPPf >= 0 And PPPf < 35 Then
+            percentRDA = (amountPerPerson / rdaValues(ipass)) * 40
+            If rdaValues(ipass) > 0 Then
+                If percentRDA >= 0 And percentRDA < 35 Then
                     testSign = "x"
-                ElseIf PPPf < 0 Then
+                ElseIf percentRDA < 0 Then
                     testSign = "x"
-                ElseIf PPPf >= 35 And PPPf < 45 Then
+                ElseIf percentRDA >= 35 And percentRDA < 45 Then
                     testSign = "/"
-                ElseIf PPPf >= 45 Then
+                ElseIf percentRDA >= 45 Then
                     Select Case ipass
                         ' Through MainIndex, rows 0 to 3 and 12 are Cal, Prot, Fat, Carb and Na;
                         ' only these get "o" from 45, the rest get "/".
@@ -255,12 +248,12 @@ Partial Public Class Form1
             aMainRow = dsNutritionsRDA.Tables("excelTable").NewRow
             aMainRow("ชื่อสารอาหาร") = HorMainArr2(ipass)
             ' Positive amounts under 0.01 get five decimals so they do not show as 0.00.
-            If nan > 0 And nan < 0.01 Then
-                aMainRow("ปริมาณที่ได้รับ") = nan.ToString("###,##0.00000")
+            If amountPerPerson > 0 And amountPerPerson < 0.01 Then
+                aMainRow("ปริมาณที่ได้รับ") = amountPerPerson.ToString("###,##0.00000")
             Else
-                aMainRow("ปริมาณที่ได้รับ") = nan.ToString("###,##0.00")
+                aMainRow("ปริมาณที่ได้รับ") = amountPerPerson.ToString("###,##0.00")
             End If
-            aMainRow("%RDA") = PPPf.ToString("##,##0.00")
+            aMainRow("%RDA") = percentRDA.ToString("##,##0.00")
             aMainRow("สรุป") = testSign
             dsNutritionsRDA.Tables("excelTable").Rows.Add(aMainRow)
 
@@ -284,9 +277,9 @@ Partial Public Class Form1
 
         Dim buyratio As New ArrayList
 
-        Dim strnotBu As String
-        Dim unapri, unab, unb As Double
-        Dim unitd As Double
+        Dim storedUnit As String
+        Dim price, storedAmount, storedGram As Double
+        Dim unitGram As Double
         Dim Ckey As Integer
         Dim strSql As String
         Dim amountGram As Double
@@ -309,51 +302,51 @@ Partial Public Class Form1
                 ' throws into the Catch.
                 amountGram = CDbl(IIf(DataGridView6.Item(3, i).Value Is DBNull.Value, 0, DataGridView6.Item(3, i).Value))
                 unit = CStr(DataGridView6.Item(4, i).Value)
-                unapri = CDbl(IIf(DataGridView6.Item(2, i).Value Is DBNull.Value, 0, DataGridView6.Item(2, i).Value))
+                price = CDbl(IIf(DataGridView6.Item(2, i).Value Is DBNull.Value, 0, DataGridView6.Item(2, i).Value))
 
                 ' Only entries 1, 3 and 4 of the returned list are used; entry 1 is compared with
                 ' the unit names below.
                 buyratio = GetBuyRatio("", Ckey, 2)
-                strnotBu = buyratio(1).ToString
-                unab = CDbl(buyratio(4))
-                unb = CDbl(buyratio(3))
+                storedUnit = buyratio(1).ToString
+                storedAmount = CDbl(buyratio(4))
+                storedGram = CDbl(buyratio(3))
 
                 ' Kept when the stored unit matches none of the inner cases.
-                unitd = unb
+                unitGram = storedGram
 
                 Select Case unit
                     Case "ขีด", "กรัม"
-                        Select Case strnotBu
+                        Select Case storedUnit
                             Case "ขีด", "กรัม"
-                                ' e.g. unb 500, unab 100 and 300 entered give 1500.
-                                unitd = unb * amountGram / unab
+                                ' e.g. storedGram 500, storedAmount 100 and 300 entered give 1500.
+                                unitGram = storedGram * amountGram / storedAmount
                             Case "กิโลกรัม"
-                                unitd = unb * amountGram / (unab * 10)
+                                unitGram = storedGram * amountGram / (storedAmount * 10)
                         End Select
 
                     Case "กิโลกรัม"
-                        Select Case strnotBu
+                        Select Case storedUnit
                             Case "ขีด"
-                                ' 1 kg is 10 ขีด; e.g. unb 100, unab 1 and 2 entered give 2000.
-                                unitd = unb * (amountGram * 10) / unab
+                                ' 1 kg is 10 ขีด; e.g. storedGram 100, storedAmount 1 and 2 entered give 2000.
+                                unitGram = storedGram * (amountGram * 10) / storedAmount
                             Case "กรัม"
-                                ' The entered amount is scaled by 1000 first; e.g. unb 100, unab
+                                ' The entered amount is scaled by 1000 first; e.g. storedGram 100, storedAmount
                                 ' 50 and 2 entered give 4000.
-                                unitd = unb * (amountGram * 1000) / unab
+                                unitGram = storedGram * (amountGram * 1000) / storedAmount
                             Case "กิโลกรัม"
-                                unitd = unb * amountGram / unab
+                                unitGram = storedGram * amountGram / storedAmount
                         End Select
 
                     Case Else
                         ' Other units take their grams from GetStandardGram instead of the stored
                         ' ratio.
-                        unitd = GetStandardGram(unit, amountGram)
+                        unitGram = GetStandardGram(unit, amountGram)
 
                 End Select
 
                 ' Any value under 1, zero included, stops the whole update; rows before this one
                 ' are already written because no transaction is used.
-                If unitd < 1 Then
+                If unitGram < 1 Then
                     MsgBox("ไม่มีข้อมูลการแปลงหน่วยซื้อ [" & unit & "] เป็นกรัมในฐานข้อมูล" & vbNewLine & "กรุณาเลือกหน่วยซื้ออื่นที่สะดวกใหม่ครับ")
                     objCnAccess.Close()
                     Exit Sub
@@ -365,9 +358,9 @@ Partial Public Class Form1
                 strSql = "update Syvitor_food set unit=?,uprice=?,uamount=?,ugram=? where ID=?"
                 objCmdSql = New OleDbCommand(strSql, objCnAccess)
                 objCmdSql.Parameters.Add(New OleDbParameter("Unit", unit))
-                objCmdSql.Parameters.Add(New OleDbParameter("Price", unapri))
+                objCmdSql.Parameters.Add(New OleDbParameter("Price", price))
                 objCmdSql.Parameters.Add(New OleDbParameter("Amount", amountGram))
-                objCmdSql.Parameters.Add(New OleDbParameter("AmountGram", unitd))
+                objCmdSql.Parameters.Add(New OleDbParameter("AmountGram", unitGram))
                 objCmdSql.Parameters.Add(New OleDbParameter("ID", Ckey))
                 objCmdSql.ExecuteNonQuery()
 

@@ -135,19 +135,19 @@ Partial Public Class Form1
         ARowDate = New ArrayList
         ARecipeCode = New ArrayList
 
-        Dim COB() As String
+        Dim ColHead() As String
         Dim i, j As Integer
 
-        ReDim COB(1)
+        ReDim ColHead(1)
         ' The rows below are indexed by these same two strings, so they must match the column
         ' names of excelTable.
-        COB(0) = "ชื่อสูตรอาหาร"
-        COB(1) = "ความถี่ที่ทำต่อสัปดาห์"
+        ColHead(0) = "ชื่อสูตรอาหาร"
+        ColHead(1) = "ความถี่ที่ทำต่อสัปดาห์"
 
         al.Clear()
 
-        For i = 0 To COB.GetUpperBound(0)
-            al.Add(COB(i))
+        For i = 0 To ColHead.GetUpperBound(0)
+            al.Add(ColHead(i))
         Next
 
         dsRecipeCode = CreateDataSet()

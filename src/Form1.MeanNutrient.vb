@@ -192,14 +192,14 @@ Partial Public Class Form1
         Dim sTable() As String
         Dim selNutri() As Integer
         Dim mydset As DataSet, dset As DataSet
-        Dim mv, TextA As String
-        Dim val_pic As ArrayList
+        Dim recipeName, TextA As String
+        Dim nutrients As ArrayList
         Dim rowFood, rowValue, tPerValue As ArrayList
         Dim datarowFood, datarowValue As DataRow
         Dim val, val_per, value_ As Double
         Dim val_idx, idxEach As Integer
         valEach = New ArrayList
-        val_pic = New ArrayList
+        nutrients = New ArrayList
         valRDA = New ArrayList
         rowFood = New ArrayList
         rowValue = New ArrayList
@@ -227,25 +227,25 @@ Partial Public Class Form1
         val_per = 0
         val = 0
         value_ = 0
-        mv = ""
+        recipeName = ""
         ' With an empty aAllList only the total and summary rows are added, with every amount at
         ' zero.
         For i = 0 To aAllList.Count - 1
-            mv = aAllList.Item(i)
-            val_pic = CalNutrientPerPerson(mv)
+            recipeName = aAllList.Item(i)
+            nutrients = CalNutrientPerPerson(recipeName)
             rowFood.Clear()
             rowValue.Clear()
-            rowFood.Add(mv)
-            rowValue.Add(mv)
-            For val_idx = 0 To val_pic.Count - 1
-                valEach(val_idx) += val_pic(val_idx)
-                rowValue.Add(val_pic(val_idx))
-                val = val_pic(val_idx)
+            rowFood.Add(recipeName)
+            rowValue.Add(recipeName)
+            For val_idx = 0 To nutrients.Count - 1
+                valEach(val_idx) += nutrients(val_idx)
+                rowValue.Add(nutrients(val_idx))
+                val = nutrients(val_idx)
                 ' The per-recipe percentage is amount / recommended value * 40, with no division
                 ' by days, so 500 against 2000 gives 10. CalNutrientPerPerson must return exactly
                 ' 14 values in sTable order, since the row loops below read 14 entries after the
                 ' name.
-                val_per = (val_pic(val_idx) / valRDA(val_idx)) * 40
+                val_per = (nutrients(val_idx) / valRDA(val_idx)) * 40
                 rowFood.Add(val_per)
             Next
             datarowFood = mydset.Tables("excelTable").NewRow()

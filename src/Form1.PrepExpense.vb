@@ -25,7 +25,7 @@ Partial Public Class Form1
         Dim TotalMoney, PerGroupMoney As Double
         Dim gm_amount, Unit_amount As Double
         Dim Truncate, tmp_Truncate As Double
-        Dim group_xi, gm_xi, tmp_xi As Integer
+        Dim tenths, recipePersons As Integer
         Dim Ratio As Double
         Dim Uom As String
         Dim FoodArr(3) As String
@@ -117,7 +117,6 @@ Partial Public Class Form1
                 myDR.Close()
                 RecipeDateCost = 0.0
                 WeightQuan = 0.0
-                group_xi = 0
                 Uom = ""
 
                 myrow = formulaDataset.Tables("excelTable").NewRow
@@ -126,14 +125,14 @@ Partial Public Class Form1
                 For i = 0 To listOfRecipeCode.Count - 1
                     ' Scales the recipe's amount from the number of persons it is written for to the
                     ' diners entered. For example, 200 g for 4 persons with 10 diners gives 500 g.
-                    tmp_xi = GetNPerson(GetRecipeName(arr_formula_detail(i)))
+                    recipePersons = GetNPerson(GetRecipeName(arr_formula_detail(i)))
                     FoodWeightArr = GetBuyRatio(listOfRecipeCode(i), 0, 1)
                     ' An empty first field means no percentage adjustment. Otherwise the weight is
                     ' divided by that percentage, so 500 g at 80 becomes 625 g.
                     If (FoodWeightArr(0).ToString = "") Then
-                        PerWeight = listOfCompositionWeight(i) * CDbl(txtPAmount.Text) / tmp_xi
+                        PerWeight = listOfCompositionWeight(i) * CDbl(txtPAmount.Text) / recipePersons
                     Else
-                        PerWeight = listOfCompositionWeight(i) * CDbl(txtPAmount.Text) / tmp_xi / (FoodWeightArr(0) / 100)
+                        PerWeight = listOfCompositionWeight(i) * CDbl(txtPAmount.Text) / recipePersons / (FoodWeightArr(0) / 100)
                     End If
                     ' WeightQuan sums the unrounded weights for the display column. The cost below
                     ' uses per-recipe rounded units, so the two can round differently.
@@ -156,8 +155,8 @@ Partial Public Class Form1
                             Truncate = 0.1
                         Else
                             Dim S() As String = (Math.Truncate(Truncate * 100) / 100).ToString("#0.00").Split(".")
-                            gm_xi = S(1).Substring(0, 1)
-                            tmp_Truncate = gm_xi / 10
+                            tenths = S(1).Substring(0, 1)
+                            tmp_Truncate = tenths / 10
                             If Math.Round(Truncate - tmp_Truncate, 9) > 0.0 Then Truncate = tmp_Truncate + 0.1
                         End If
                         ' get fix amount in gm
@@ -196,8 +195,8 @@ Partial Public Class Form1
                             Truncate = 0.1
                         Else
                             Dim S() As String = (Math.Truncate(Truncate * 100) / 100).ToString("#0.00").Split(".")
-                            gm_xi = S(1).Substring(0, 1)
-                            tmp_Truncate = gm_xi / 10
+                            tenths = S(1).Substring(0, 1)
+                            tmp_Truncate = tenths / 10
                             If Math.Round(Truncate - tmp_Truncate, 9) > 0.0 Then Truncate = tmp_Truncate + 0.1
                         End If
                         ' A fraction that rounds up to a full kilogram is carried into the kilogram
@@ -298,7 +297,7 @@ tailer1:
         Dim myconn As OleDbConnection
         Dim myDR As OleDbDataReader
         Dim strSQL As String
-        Dim xi_e, xi_g, xi_d, xi_m As Integer
+        Dim desertFound, fruitFound, drinkFound, mainDishFound As Integer
         Dim Selection As Integer
 
         ' ========================================
@@ -320,13 +319,13 @@ tailer1:
         For xi = 0 To chkLBDesert.Items.Count - 1
             chkLBDesert.SetItemChecked(xi, False)
         Next xi
-        xi_e = 0
+        desertFound = 0
         ' Stops at the first match, so at most one item per list is ticked.
         For xi = 0 To FoodCode.Count - 1
             Selection = BinSearch(chkLBDesert, GetRecipeName(FoodCode(xi)))
             If Selection >= 0 Then
                 chkLBDesert.SetItemChecked(Selection, True)
-                xi_e = 1
+                desertFound = 1
                 Exit For
             End If
         Next xi
@@ -335,12 +334,12 @@ tailer1:
         For xi = 0 To chkLBFruit.Items.Count - 1
             chkLBFruit.SetItemChecked(xi, False)
         Next xi
-        xi_g = 0
+        fruitFound = 0
         For xi = 0 To FoodCode.Count - 1
             Selection = BinSearch(chkLBFruit, GetRecipeName(FoodCode(xi)))
             If Selection >= 0 Then
                 chkLBFruit.SetItemChecked(Selection, True)
-                xi_g = 1
+                fruitFound = 1
                 Exit For
             End If
         Next xi
@@ -349,12 +348,12 @@ tailer1:
         For xi = 0 To chkLBDrink.Items.Count - 1
             chkLBDrink.SetItemChecked(xi, False)
         Next xi
-        xi_d = 0
+        drinkFound = 0
         For xi = 0 To FoodCode.Count - 1
             Selection = BinSearch(chkLBDrink, GetRecipeName(FoodCode(xi)))
             If Selection >= 0 Then
                 chkLBDrink.SetItemChecked(Selection, True)
-                xi_d = 1
+                drinkFound = 1
                 Exit For
             End If
         Next xi
@@ -362,18 +361,18 @@ tailer1:
         For xi = 0 To chkLBMainDish.Items.Count - 1
             chkLBMainDish.SetItemChecked(xi, False)
         Next xi
-        xi_m = 0
+        mainDishFound = 0
         For xi = 0 To FoodCode.Count - 1
             Selection = BinSearch(chkLBMainDish, GetRecipeName(FoodCode(xi)))
             If Selection >= 0 Then
                 chkLBMainDish.SetItemChecked(Selection, True)
-                xi_m = 1
+                mainDishFound = 1
                 Exit For
             End If
         Next xi
 
         ' Shows the message when any of the four lists found no planned dish to tick.
-        If (xi_e = 0 Or xi_g = 0 Or xi_d = 0 Or xi_m = 0) = True Then MsgBox("มีข้อผิดพลาดบางประการในการติ๊กรายการอาหารเดิมบางรายการด้วยโปรแกรม" & vbNewLine & "ช่วยติ๊กรายการที่โปรแกรมติ๊กไม่ได้ด้วยมือตามรายการอาหารไปก่อน แล้วแก้ไขใหม่ตามสะดวกครับ")
+        If (desertFound = 0 Or fruitFound = 0 Or drinkFound = 0 Or mainDishFound = 0) Then MsgBox("มีข้อผิดพลาดบางประการในการติ๊กรายการอาหารเดิมบางรายการด้วยโปรแกรม" & vbNewLine & "ช่วยติ๊กรายการที่โปรแกรมติ๊กไม่ได้ด้วยมือตามรายการอาหารไปก่อน แล้วแก้ไขใหม่ตามสะดวกครับ")
 
 
     End Sub

@@ -333,7 +333,7 @@ Partial Public Class Form1
         Dim aTmp() As String
         Dim BegWeek, EndWeek, endDate As Date
         Dim sDayOfWeek As Integer
-        Dim sDate, stmp As String
+        Dim sDate As String
 
         Dim oldCI As System.Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
         ' Under en-US the string-to-Date conversions below read a Gregorian year in a known
@@ -345,10 +345,9 @@ Partial Public Class Form1
 
         'preparing Start Day And End Day of selected Month
         dtBegin = dtBC
-        stmp = sDate
         ' The year is taken from the first part and the month from the second, so GetBCDate's
         ' result must keep that dash-separated layout.
-        aTmp = stmp.Split("-")
+        aTmp = sDate.Split("-")
         nYear = aTmp(0)
         nMonth = aTmp(1)
 

@@ -82,7 +82,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub btnPNRead_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPNRead.Click
         Dim sql As String
-        Dim xxtype As Integer
+        Dim recipeType As Integer
 
         MyConn = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; JET OLEDB:Database password=YOUR_DB_PASSWORD;Data Source=" & DBNameA)
         MyConn.Open()
@@ -96,22 +96,22 @@ Partial Public Class Form1
             cmda.Parameters.Add(New OleDbParameter("recipe_name", txtFormula1.Text))
         End If
         dr = cmda.ExecuteReader
-        xxtype = 0
+        recipeType = 0
         While dr.Read
             txtFormula1.Text = dr.Item(0).ToString
             lblPRecord.Text = dr.Item(1).ToString
             TxtNPerson.Text = dr.Item(2).ToString
             txtFSource.Text = dr.Item(3).ToString
-            xxtype = IIf(dr.Item(4) Is DBNull.Value, 0, dr.Item(4))
+            recipeType = IIf(dr.Item(4) Is DBNull.Value, 0, dr.Item(4))
         End While
         dr.Close()
         MyConn.Close()
         ' recipe_type 0 or NULL clears the category. Codes 1 to 4 map to fixed captions, and any
         ' other nonzero code leaves the previous caption in place, since there is no Case Else.
-        If xxtype = 0 Then
+        If recipeType = 0 Then
             cmbFoodTypeE.Text = ""
         Else
-            Select Case xxtype
+            Select Case recipeType
                 Case 1
                     cmbFoodTypeE.Text = "อาหารคาว"
                 Case 2
@@ -131,16 +131,16 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub btnFNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFNext.Click
         Dim sql As String
-        Dim xxmax, xxtype As Integer
+        Dim maxCode, recipeType As Integer
 
         MyConn = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; JET OLEDB:Database password=YOUR_DB_PASSWORD;Data Source=" & DBNameA)
         MyConn.Open()
         sql = "select max(recipe_code) from recipe"
         cmda = New OleDbCommand(sql, MyConn)
         dr = cmda.ExecuteReader
-        xxmax = 0
+        maxCode = 0
         While dr.Read
-            If dr.Item(0) IsNot DBNull.Value Then xxmax = dr.Item(0)
+            If dr.Item(0) IsNot DBNull.Value Then maxCode = dr.Item(0)
         End While
         dr.Close()
 
@@ -151,7 +151,7 @@ Partial Public Class Form1
         End If
         ' lblPRecord.Text must hold an integer code, because it is both parsed with CInt here and
         ' placed directly into the SQL text below.
-        If xxmax = CInt(lblPRecord.Text.Trim) Then
+        If maxCode = CInt(lblPRecord.Text.Trim) Then
             sql = sql + " from recipe" & " where recipe_code=(select max(recipe_code) from recipe)"
         Else
             ' Picks the smallest code above the current one, so gaps in recipe_code are skipped.
@@ -159,20 +159,20 @@ Partial Public Class Form1
         End If
         cmda = New OleDbCommand(sql, MyConn)
         dr = cmda.ExecuteReader
-        xxtype = 0
+        recipeType = 0
         While dr.Read
             txtFormula1.Text = dr.Item(0).ToString
             lblPRecord.Text = dr.Item(1).ToString
             TxtNPerson.Text = dr.Item(2).ToString
             txtFSource.Text = dr.Item(3).ToString
-            xxtype = IIf(dr.Item(4) Is DBNull.Value, 0, dr.Item(4))
+            recipeType = IIf(dr.Item(4) Is DBNull.Value, 0, dr.Item(4))
         End While
         dr.Close()
         MyConn.Close()
-        If xxtype = 0 Then
+        If recipeType = 0 Then
             cmbFoodTypeE.Text = ""
         Else
-            Select Case xxtype
+            Select Case recipeType
                 Case 1
                     cmbFoodTypeE.Text = "อาหารคาว"
                 Case 2
@@ -192,16 +192,16 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub btnFPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFPrevious.Click
         Dim sql As String
-        Dim xxmin, xxtype As Integer
+        Dim minCode, recipeType As Integer
 
         MyConn = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; JET OLEDB:Database password=YOUR_DB_PASSWORD;Data Source=" & DBNameA)
         MyConn.Open()
         sql = "select min(recipe_code) from recipe"
         cmda = New OleDbCommand(sql, MyConn)
         dr = cmda.ExecuteReader
-        xxmin = 0
+        minCode = 0
         While dr.Read
-            If dr.Item(0) IsNot DBNull.Value Then xxmin = dr.Item(0)
+            If dr.Item(0) IsNot DBNull.Value Then minCode = dr.Item(0)
         End While
         dr.Close()
 
@@ -209,7 +209,7 @@ Partial Public Class Form1
         If lblPRecord.Text.Trim.Length < 1 Then
             lblPRecord.Text = 1
         End If
-        If xxmin = CInt(lblPRecord.Text.Trim) Then
+        If minCode = CInt(lblPRecord.Text.Trim) Then
             sql = sql + " from recipe" & " where recipe_code=(select min(recipe_code) from recipe)"
         Else
             ' Picks the largest code below the current one, so gaps in recipe_code are skipped.
@@ -217,20 +217,20 @@ Partial Public Class Form1
         End If
         cmda = New OleDbCommand(sql, MyConn)
         dr = cmda.ExecuteReader
-        xxtype = 0
+        recipeType = 0
         While dr.Read
             txtFormula1.Text = dr.Item(0).ToString
             lblPRecord.Text = dr.Item(1).ToString
             TxtNPerson.Text = dr.Item(2).ToString
             txtFSource.Text = dr.Item(3).ToString
-            xxtype = IIf(dr.Item(4) Is DBNull.Value, 0, dr.Item(4))
+            recipeType = IIf(dr.Item(4) Is DBNull.Value, 0, dr.Item(4))
         End While
         dr.Close()
         MyConn.Close()
-        If xxtype = 0 Then
+        If recipeType = 0 Then
             cmbFoodTypeE.Text = ""
         Else
-            Select Case xxtype
+            Select Case recipeType
                 Case 1
                     cmbFoodTypeE.Text = "อาหารคาว"
                 Case 2

@@ -190,11 +190,11 @@ Partial Public Class Form1
         Dim intState As Integer
 
         Dim ds As DataSet
-        Dim palam() As String = {"ชื่อสูตรอาหาร", "ความถี่ที่ทำต่อระยะเวลาที่เลือก"}
+        Dim ColHead() As String = {"ชื่อสูตรอาหาร", "ความถี่ที่ทำต่อระยะเวลาที่เลือก"}
         Dim xDt As DataRow
         al.Clear()
-        For intState = 0 To palam.GetUpperBound(0)
-            al.Add(palam(intState))
+        For intState = 0 To ColHead.GetUpperBound(0)
+            al.Add(ColHead(intState))
         Next
         ds = CreateDataSet()
         strSQL = "select distinct recipe_code from recipe_prep where pdate between ? and ?"
@@ -227,7 +227,7 @@ Partial Public Class Form1
             dr = cmd.ExecuteReader
             While dr.Read
                 xDt = ds.Tables("excelTable").NewRow
-                ' These column names must match the palam strings exactly, since the row is
+                ' These column names must match the ColHead strings exactly, since the row is
                 ' indexed by them.
                 xDt("ชื่อสูตรอาหาร") = GetRecipeName(Arr(intState))
                 ' An aggregate count always returns one row, so each code yields exactly one grid

@@ -14,15 +14,15 @@ Partial Public Class Form1
 
         Dim i, j, RecipeCode As Integer
         Dim pAmount, pAmount2, Ratio, PersonT, PersonCodeForRecipe As Double
-        Dim qEnergy, qProtein, qFat, qCarb, qVitA, qThiamine, qRiboflavin, qNiacin, qAscorbic, qAlcohol As Double
-        Dim qCalcium, qIron, qSodium, qPhosphorus, qFiber As Double
-        Dim qCholesterol, qPotassium, qMagnesium, qVitD, qVitE, qZinc As Double
+        Dim qEnergy, qProtein, qFat, qCarb, qSodium, qThiamine, qCopper, qMagnesium, qPhosphorus, qManganese As Double
+        Dim qCalcium, qIron, qZinc, qCobalt, qFiber As Double
+        Dim qMoisture, qAsh, qPotassium As Double
         Dim mark(11) As Double
         Dim SUMqEnergy, TotalqAmount, TotalPrice As Double
-        Dim Rowexcel0Amount, BuyAmount As Double
+        Dim EatAmount, BuyAmount As Double
         Dim qEnergy2 As Double
         Dim s As String
-        Dim rangeTAmount As String
+        Dim RecipeName As String
         Dim dt As DataSet
         Dim Rowexcel, Rowexcel0, Rowexcel00, RowNutrient As DataRow
         Dim strArray() As String
@@ -45,7 +45,7 @@ Partial Public Class Form1
             Next i
 
             dt = CreateDataSet()
-            rangeTAmount = txtFormula1.Text
+            RecipeName = txtFormula1.Text
 
             '  Q u e r y   d i s p l a y    p e r c e n t a g e
             Dim sql As String
@@ -98,23 +98,20 @@ Partial Public Class Form1
             qProtein = 0
             qFat = 0
             qCarb = 0
-            qVitA = 0
-            qMagnesium = 0
-            qCalcium = 0
-            qNiacin = 0
-            qAscorbic = 0
-            qIron = 0
-            qRiboflavin = 0
-            qAlcohol = 0
             qSodium = 0
-            qPhosphorus = 0
-            qThiamine = 0
-            qCholesterol = 0
             qPotassium = 0
-            qFiber = 0
-            qVitD = 0
-            qVitE = 0
+            qCalcium = 0
+            qMagnesium = 0
+            qPhosphorus = 0
+            qIron = 0
+            qCopper = 0
+            qManganese = 0
             qZinc = 0
+            qCobalt = 0
+            qThiamine = 0
+            qMoisture = 0
+            qAsh = 0
+            qFiber = 0
             TotalqAmount = 0
             SUMqEnergy = 0
             TotalPrice = 0
@@ -135,13 +132,13 @@ Partial Public Class Form1
                 pUnit = CStr(dr.Item(1))
                 ' Scales the recipe's grams to the requested diners. For example, 200 g in a recipe
                 ' for 4, served to 10, gives 200 * 10 / 4 = 500 g.
-                Rowexcel0Amount = CDbl(dr.Item(0)) * PersonT / PersonCodeForRecipe
+                EatAmount = CDbl(dr.Item(0)) * PersonT / PersonCodeForRecipe
                 pAmount2 = pAmount * PersonT / PersonCodeForRecipe
-                TotalqAmount = TotalqAmount + Rowexcel0Amount
+                TotalqAmount = TotalqAmount + EatAmount
                 PurchaseAmount = GetBuyRatio(pUnit, 0, 1)
                 ' Purchased weight is the eaten weight divided by the edible percentage, the first
                 ' GetBuyRatio value. For example, 80 turns 500 g eaten into 625 g bought.
-                BuyAmount = Rowexcel0Amount / (PurchaseAmount(0) / 100)
+                BuyAmount = EatAmount / (PurchaseAmount(0) / 100)
                 TotalPrice = TotalPrice + PurchaseAmount(2)
                 ' The third GetBuyRatio value is added to TotalPrice and shown as "price/unit"
                 ' together with the second value.
@@ -151,14 +148,14 @@ Partial Public Class Form1
                 Rowexcel.Item("ชื่อวัตถุดิบ") = dr(4)
                 Rowexcel.Item("ปริมาณที่ใช้กิน") = pAmount2.ToString("#,###,###.##")
                 Rowexcel.Item("หน่วยนับทั่วไป") = UnitType
-                Rowexcel.Item("น้ำหนักที่กินเป็นกิโลกรัม") = GetKg(Rowexcel0Amount.ToString).ToString("#,###,###.##")
-                Rowexcel.Item("น้ำหนักที่กินเป็นกรัม") = GetGram(Rowexcel0Amount.ToString).ToString("#,###,###.##")
+                Rowexcel.Item("น้ำหนักที่กินเป็นกิโลกรัม") = GetKg(EatAmount.ToString).ToString("#,###,###.##")
+                Rowexcel.Item("น้ำหนักที่กินเป็นกรัม") = GetGram(EatAmount.ToString).ToString("#,###,###.##")
                 Rowexcel.Item("น้ำหนักที่ซื้อเป็นกิโลกรัม") = GetKg(BuyAmount.ToString).ToString("#,###,###.##")
                 Rowexcel.Item("น้ำหนักที่ซื้อเป็นกรัม") = GetGram(BuyAmount.ToString).ToString("#,###,###.##")
                 Rowexcel.Item("ราคาต่อหน่วย(บาท)") = UnitType2
                 dt.Tables("excelTable").Rows.Add(Rowexcel)
 
-                NutrientAmount = ReadNutrient2(Rowexcel0Amount, pUnit)
+                NutrientAmount = ReadNutrient2(EatAmount, pUnit)
 
                 ' SUMqEnergy adds the running totals rather than each ingredient's share. It is only
                 ' compared with zero below, so its size carries no meaning.
@@ -170,32 +167,32 @@ Partial Public Class Form1
                 SUMqEnergy = SUMqEnergy + qFat
                 qCarb = qCarb + NutrientAmount(3)
                 SUMqEnergy = SUMqEnergy + qCarb
-                qVitA = qVitA + NutrientAmount(4)
-                SUMqEnergy = SUMqEnergy + qVitA
-                qMagnesium = qMagnesium + NutrientAmount(5)
-                SUMqEnergy = SUMqEnergy + qMagnesium
+                qSodium = qSodium + NutrientAmount(4)
+                SUMqEnergy = SUMqEnergy + qSodium
+                qPotassium = qPotassium + NutrientAmount(5)
+                SUMqEnergy = SUMqEnergy + qPotassium
                 qCalcium = qCalcium + NutrientAmount(6)
                 SUMqEnergy = SUMqEnergy + qCalcium
-                qNiacin = qNiacin + NutrientAmount(7)
-                SUMqEnergy = SUMqEnergy + qNiacin
-                qAscorbic = qAscorbic + NutrientAmount(8)
-                SUMqEnergy = SUMqEnergy + qAscorbic
+                qMagnesium = qMagnesium + NutrientAmount(7)
+                SUMqEnergy = SUMqEnergy + qMagnesium
+                qPhosphorus = qPhosphorus + NutrientAmount(8)
+                SUMqEnergy = SUMqEnergy + qPhosphorus
                 qIron = qIron + NutrientAmount(9)
                 SUMqEnergy = SUMqEnergy + qIron
-                qRiboflavin = qRiboflavin + NutrientAmount(10)
-                SUMqEnergy = SUMqEnergy + qRiboflavin
-                qAlcohol = qAlcohol + NutrientAmount(11)
-                SUMqEnergy = SUMqEnergy + qAlcohol
-                qSodium = qSodium + NutrientAmount(12)
-                SUMqEnergy = SUMqEnergy + qSodium
-                qPhosphorus = qPhosphorus + NutrientAmount(13)
-                SUMqEnergy = SUMqEnergy + qPhosphorus
+                qCopper = qCopper + NutrientAmount(10)
+                SUMqEnergy = SUMqEnergy + qCopper
+                qManganese = qManganese + NutrientAmount(11)
+                SUMqEnergy = SUMqEnergy + qManganese
+                qZinc = qZinc + NutrientAmount(12)
+                SUMqEnergy = SUMqEnergy + qZinc
+                qCobalt = qCobalt + NutrientAmount(13)
+                SUMqEnergy = SUMqEnergy + qCobalt
                 qThiamine = qThiamine + NutrientAmount(14)
                 SUMqEnergy = SUMqEnergy + qThiamine
-                qCholesterol = qCholesterol + NutrientAmount(15)
-                SUMqEnergy = SUMqEnergy + qCholesterol
-                qPotassium = qPotassium + NutrientAmount(16)
-                SUMqEnergy = SUMqEnergy + qPotassium
+                qMoisture = qMoisture + NutrientAmount(15)
+                SUMqEnergy = SUMqEnergy + qMoisture
+                qAsh = qAsh + NutrientAmount(16)
+                SUMqEnergy = SUMqEnergy + qAsh
                 qFiber = qFiber + NutrientAmount(17)
                 SUMqEnergy = SUMqEnergy + qFiber
             End While
@@ -213,38 +210,38 @@ Partial Public Class Form1
                 qProtein = qProtein * 100 / TotalqAmount
                 qFat = qFat * 100 / TotalqAmount
                 qCarb = qCarb * 100 / TotalqAmount
-                qVitA = qVitA * 100 / TotalqAmount
-                qMagnesium = qMagnesium * 100 / TotalqAmount
-                qCalcium = qCalcium * 100 / TotalqAmount
-                qNiacin = qNiacin * 100 / TotalqAmount
-                qAscorbic = qAscorbic * 100 / TotalqAmount
-                qIron = qIron * 100 / TotalqAmount
-                qRiboflavin = qRiboflavin * 100 / TotalqAmount
-                qAlcohol = qAlcohol * 100 / TotalqAmount
                 qSodium = qSodium * 100 / TotalqAmount
-                qPhosphorus = qPhosphorus * 100 / TotalqAmount
-                qThiamine = qThiamine * 100 / TotalqAmount
-                qCholesterol = qCholesterol * 100 / TotalqAmount
                 qPotassium = qPotassium * 100 / TotalqAmount
+                qCalcium = qCalcium * 100 / TotalqAmount
+                qMagnesium = qMagnesium * 100 / TotalqAmount
+                qPhosphorus = qPhosphorus * 100 / TotalqAmount
+                qIron = qIron * 100 / TotalqAmount
+                qCopper = qCopper * 100 / TotalqAmount
+                qManganese = qManganese * 100 / TotalqAmount
+                qZinc = qZinc * 100 / TotalqAmount
+                qCobalt = qCobalt * 100 / TotalqAmount
+                qThiamine = qThiamine * 100 / TotalqAmount
+                qMoisture = qMoisture * 100 / TotalqAmount
+                qAsh = qAsh * 100 / TotalqAmount
                 qFiber = qFiber * 100 / TotalqAmount
             Else
                 qEnergy = 0
                 qProtein = 0
                 qFat = 0
                 qCarb = 0
-                qVitA = 0
-                qMagnesium = 0
-                qCalcium = 0
-                qNiacin = 0
-                qAscorbic = 0
-                qIron = 0
-                qRiboflavin = 0
-                qAlcohol = 0
                 qSodium = 0
-                qPhosphorus = 0
-                qThiamine = 0
-                qCholesterol = 0
                 qPotassium = 0
+                qCalcium = 0
+                qMagnesium = 0
+                qPhosphorus = 0
+                qIron = 0
+                qCopper = 0
+                qManganese = 0
+                qZinc = 0
+                qCobalt = 0
+                qThiamine = 0
+                qMoisture = 0
+                qAsh = 0
                 qFiber = 0
             End If
 
@@ -257,7 +254,7 @@ Partial Public Class Form1
             ' The score is the per-diner amount divided by the reference in mark. A score under 12 is
             ' flagged with "*".
             qEnergy2 = qEnergy / mark(0)
-            ' Each line has the form "name|amount|score" and ends with CRLF. The loop at 338 parses
+            ' Each line has the form "name|amount|score" and ends with CRLF. The loop below parses
             ' these lines back into grid rows.
             s = "พลังงาน|" & qEnergy.ToString("#,###.##") & "|" & qEnergy2.ToString("#,###.##")
             If qEnergy2 < 12 Then
@@ -369,7 +366,7 @@ Partial Public Class Form1
             DataGridView2.DataSource = Nothing
 
             DataGridView2.DataSource = dt.Tables("excelTable")
-            lblDisplayRecipe.Text = "ส่วนประกอบสูตรอาหาร และปริมาณสารอาหารที่ได้รับจากสูตรอาหาร " & rangeTAmount
+            lblDisplayRecipe.Text = "ส่วนประกอบสูตรอาหาร และปริมาณสารอาหารที่ได้รับจากสูตรอาหาร " & RecipeName
         Finally
             MyConn.Close()
         End Try

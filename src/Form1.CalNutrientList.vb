@@ -11,8 +11,8 @@ Partial Public Class Form1
         Dim Matching As New ArrayList
         Dim RDAList As New ArrayList
         Dim BuyRatio As New ArrayList
-        Dim rowPriceSum As DataRow, rowPriceSumPerPerson As DataRow
-        Dim PerPerson As Double, IPrice As Double, buyNum As Double
+        Dim rowPriceSum As DataRow, rowPriceTotal As DataRow
+        Dim PerPerson As Double, BuyGram As Double, buyNum As Double
         Dim CalPrice As Double, TPrice As Double, weightCal As Double, gramCal As Double, GramCounter As Double
         Dim GramC As Double, UnitP As Double, PriceUnit As String, GramP As Double, GramPer As Double, UnitAmount As Double
         Dim index As Integer
@@ -20,7 +20,7 @@ Partial Public Class Form1
         Dim TDS As DataSet, NDS As DataSet
         Dim TSql As String, strFoodCode As String, Recipe As String, SourceT As String
         Dim strCalMatch() As String, strUnit() As String
-        Dim strBuy As String, strColWidth() As String
+        Dim strBuy As String
         Dim TAmount As Double, NAmount As Double
         Dim strPrice() As String
         Dim strArrayR() As String, strArrayA As String, strArrayE() As String
@@ -28,8 +28,8 @@ Partial Public Class Form1
         Dim NRDA() As String
         Dim RCode As Integer, PRecord As Double, PAmount As Double
         Dim RDAMatch() As Integer
-        Dim PrePrice As Double, PercentR As Double, FPricePer As String
-        Dim rowrowSumPerPerson As DataRow
+        Dim Intake As Double, PercentR As Double, Rating As String
+        Dim rowPricePerPerson As DataRow
         Dim rowTemp As DataRow
         Try
 
@@ -123,7 +123,7 @@ Partial Public Class Form1
 
                 ' BuyRatio(0) is a percentage, so dividing by it scales the eaten weight up to the
                 ' weight to buy. For example, 150 g eaten at 75 gives 200 g to buy.
-                IPrice = GramP / (BuyRatio(0) / 100)
+                BuyGram = GramP / (BuyRatio(0) / 100)
 
                 ' The price is charged per whole pack of BuyRatio(3), with a partial pack rounded up.
                 ' If BuyRatio(3) is zero or negative, the ingredient costs 0.
@@ -132,8 +132,8 @@ Partial Public Class Form1
                         ' For weight units, the fraction of a pack is rounded up to the next tenth.
                         ' For example, 234 / 100 = 2.34 gives 2.4 packs. This relies on the current
                         ' culture formatting decimals with a '.' separator.
-                        GramCounter = IPrice / BuyRatio(3)
-                        GramC = GramCounter - Math.Truncate(IPrice / BuyRatio(3))
+                        GramCounter = BuyGram / BuyRatio(3)
+                        GramC = GramCounter - Math.Truncate(BuyGram / BuyRatio(3))
                         If GramC > 0 And GramC < 0.1 Then
                             GramC = 0.1
                         Else
@@ -144,12 +144,12 @@ Partial Public Class Form1
                                 GramC = weightCal + 0.1
                             End If
                         End If
-                        gramCal = Math.Truncate(IPrice / BuyRatio(3)) + GramC
+                        gramCal = Math.Truncate(BuyGram / BuyRatio(3)) + GramC
                     Else
                         ' Other units are rounded up to the next quarter pack. For example, 2.3
                         ' becomes 2.5, and 2.8 becomes 3.
-                        GramCounter = IPrice / BuyRatio(3)
-                        GramC = GramCounter - Math.Truncate(IPrice / BuyRatio(3))
+                        GramCounter = BuyGram / BuyRatio(3)
+                        GramC = GramCounter - Math.Truncate(BuyGram / BuyRatio(3))
                         If GramC > 0 And GramC <= 0.25 Then
                             GramC = 0.25
                         ElseIf GramC > 0.25 And GramC <= 0.5 Then
@@ -159,7 +159,7 @@ Partial Public Class Form1
                         ElseIf GramC > 0.75 And GramC < 1 Then
                             GramC = 1
                         End If
-                        gramCal = Math.Truncate(IPrice / BuyRatio(3)) + GramC
+                        gramCal = Math.Truncate(BuyGram / BuyRatio(3)) + GramC
                     End If
                     CalPrice = BuyRatio(2) * gramCal
                 Else
@@ -275,21 +275,21 @@ Partial Public Class Form1
 
             PerPerson = TPrice / CDbl(txtPAmount.Text.Trim)
 
-            rowPriceSumPerPerson = TDS.Tables.Item("excelTable").NewRow()
-            rowPriceSumPerPerson.Item("ชื่อวัตถุดิบ") = "รวมซื้อ"
-            rowPriceSumPerPerson.Item("ปริมาณที่ซื้อ/ใช้") = ""
-            rowPriceSumPerPerson.Item("น้ำหนักที่กิน") = ""
-            rowPriceSumPerPerson.Item("ราคาที่ซื้อ") = TPrice.ToString("###,###,##0.00") & " บาท"
-            rowPriceSumPerPerson.Item("ราคา/หน่วย") = ""
-            TDS.Tables.Item("excelTable").Rows.Add(rowPriceSumPerPerson)
+            rowPriceTotal = TDS.Tables.Item("excelTable").NewRow()
+            rowPriceTotal.Item("ชื่อวัตถุดิบ") = "รวมซื้อ"
+            rowPriceTotal.Item("ปริมาณที่ซื้อ/ใช้") = ""
+            rowPriceTotal.Item("น้ำหนักที่กิน") = ""
+            rowPriceTotal.Item("ราคาที่ซื้อ") = TPrice.ToString("###,###,##0.00") & " บาท"
+            rowPriceTotal.Item("ราคา/หน่วย") = ""
+            TDS.Tables.Item("excelTable").Rows.Add(rowPriceTotal)
 
-            rowrowSumPerPerson = TDS.Tables.Item("excelTable").NewRow()
-            rowrowSumPerPerson.Item("ชื่อวัตถุดิบ") = "ค่าใช้จ่ายต่อหัว (" & txtPAmount.Text.Trim & " คน)"
-            rowrowSumPerPerson.Item("ปริมาณที่ซื้อ/ใช้") = ""
-            rowrowSumPerPerson.Item("น้ำหนักที่กิน") = ""
-            rowrowSumPerPerson.Item("ราคาที่ซื้อ") = PerPerson.ToString("#,###,##0.00") & " บาท"
-            rowrowSumPerPerson.Item("ราคา/หน่วย") = ""
-            TDS.Tables.Item("excelTable").Rows.Add(rowrowSumPerPerson)
+            rowPricePerPerson = TDS.Tables.Item("excelTable").NewRow()
+            rowPricePerPerson.Item("ชื่อวัตถุดิบ") = "ค่าใช้จ่ายต่อหัว (" & txtPAmount.Text.Trim & " คน)"
+            rowPricePerPerson.Item("ปริมาณที่ซื้อ/ใช้") = ""
+            rowPricePerPerson.Item("น้ำหนักที่กิน") = ""
+            rowPricePerPerson.Item("ราคาที่ซื้อ") = PerPerson.ToString("#,###,##0.00") & " บาท"
+            rowPricePerPerson.Item("ราคา/หน่วย") = ""
+            TDS.Tables.Item("excelTable").Rows.Add(rowPricePerPerson)
 
             ' Setting the binding to Nothing first drops the columns generated for the previous table.
             DataGridView2.DataSource = Nothing
@@ -315,48 +315,48 @@ Partial Public Class Form1
             RDAList = GetFoodRDA()
 
             For index = 0 To RDAList.Count - 1
-                PrePrice = Matching(RDAMatch(index))
+                Intake = Matching(RDAMatch(index))
                 ' Intake is scaled so that meeting the full allowance scores 40. For example, 20
                 ' against an allowance of 50 gives 16.
-                PercentR = (PrePrice / RDAList(index)) * 40
+                PercentR = (Intake / RDAList(index)) * 40
 
                 If RDAList(index) > 0 Then
                     ' Below 35 is marked "x", and 35 up to but not including 45 is marked "/". From
                     ' 45, energy, protein, fat, carbohydrate and sodium are marked "o", and the rest
                     ' are marked "/".
                     If PercentR >= 0 And PercentR < 35 Then
-                        FPricePer = "x"
+                        Rating = "x"
                     ElseIf PercentR < 0 Then
-                        FPricePer = "x"
+                        Rating = "x"
                     ElseIf PercentR >= 35 And PercentR < 45 Then
-                        FPricePer = "/"
+                        Rating = "/"
                     ElseIf PercentR >= 45 Then
                         Select Case index
                             Case 0, 1, 2, 3, 12
-                                FPricePer = "o"
+                                Rating = "o"
                             Case 4, 6, 7, 8, 9, 10, 11
-                                FPricePer = "/"
+                                Rating = "/"
                             Case Else
-                                FPricePer = "/"
+                                Rating = "/"
                         End Select
                     Else
-                        FPricePer = "ผิดพลาด"
+                        Rating = "ผิดพลาด"
                     End If
                 Else
                     ' A nutrient with no positive allowance gets no summary mark.
-                    FPricePer = ""
+                    Rating = ""
                 End If
 
                 rowTemp = NDS.Tables.Item("excelTable").NewRow()
                 rowTemp.Item("ชื่อสารอาหาร") = NRDA(index)
                 ' Very small amounts get five decimals so they do not print as 0.00.
-                If PrePrice > 0 And PrePrice < 0.01 Then
-                    rowTemp.Item("ปริมาณที่ได้รับ") = PrePrice.ToString("###,##0.00000")
+                If Intake > 0 And Intake < 0.01 Then
+                    rowTemp.Item("ปริมาณที่ได้รับ") = Intake.ToString("###,##0.00000")
                 Else
-                    rowTemp.Item("ปริมาณที่ได้รับ") = PrePrice.ToString("###,##0.00")
+                    rowTemp.Item("ปริมาณที่ได้รับ") = Intake.ToString("###,##0.00")
                 End If
                 rowTemp.Item("%RDA") = PercentR.ToString("###,##0.00")
-                rowTemp.Item("สรุป") = FPricePer
+                rowTemp.Item("สรุป") = Rating
                 NDS.Tables.Item("excelTable").Rows.Add(rowTemp)
             Next index
 
@@ -371,7 +371,6 @@ Partial Public Class Form1
         DataGridView6.Rows.Clear()
         DataGridView6.Columns.Clear()
         strPrice = {"ID", "ชื่อวัตถุดิบ", "ราคาซื้อ(บาท)", "ต่อจำนวน", "หน่วย"}
-        strColWidth = {3, 3, 3, 3, 3}
 
         For index = 0 To strPrice.GetUpperBound(0)
             DataGridView6.Columns.Add("ID" & index.ToString, strPrice(index))

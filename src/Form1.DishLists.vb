@@ -309,7 +309,6 @@ M1:     For j = 0 To aAllList.Count - 1
 
 
     Private Sub mnuFoodPrebManual_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFoodPrebManual.Click
-        Dim Proc As New Process()
         ' DBNameP is joined to the file name as it stands, so it must end with a path separator.
         FileName = DBNameP & "schoollunchmanagementsuggest.chm"
         FileName = FileName.Replace("\", "/")

@@ -121,16 +121,14 @@ Partial Public Class Form1
     Private Sub ExportToExcel(ByVal dt As DataTable, ByVal iVType As Integer)
         Dim dcColumn As DataColumn
         Dim iCol As Integer
-        Dim dc As System.Globalization.CultureInfo
+        Dim OldCult As System.Globalization.CultureInfo
         Dim drRow As DataRow
         Dim iRow As Integer
 
         '== dt is a DataTable in a DataSet.
-        Dim dtData As New DataTable
-        dtData = dt
 
-        dc = System.Threading.Thread.CurrentThread.CurrentCulture
-        ' Excel is automated under en-US, and the caller's culture is saved in dc to be put back
+        OldCult = System.Threading.Thread.CurrentThread.CurrentCulture
+        ' Excel is automated under en-US, and the caller's culture is saved in OldCult to be put back
         ' at the end.
         System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("en-US")
 
@@ -165,7 +163,7 @@ Partial Public Class Form1
             End If
             iCol = 0
             '== Column headings
-            For Each dcColumn In dtData.Columns
+            For Each dcColumn In dt.Columns
                 iCol = iCol + 1
                 ' Excel cells start at 1, so headings go in row 1 and data starts in row 2.
                 oSheet.Cells(1, iCol) = dcColumn.ColumnName
@@ -174,18 +172,18 @@ Partial Public Class Form1
             '== Data starts on line 2
             iRow = 1
             '== Rows
-            For Each drRow In dtData.Rows
+            For Each drRow In dt.Rows
                 iRow = iRow + 1
                 iCol = 0
                 '== Columns
-                For Each dcColumn In dtData.Columns
+                For Each dcColumn In dt.Columns
                     iCol = iCol + 1
                     oSheet.Cells(iRow, iCol) = drRow(dcColumn.ColumnName)
                 Next
             Next
 
         Finally
-            System.Threading.Thread.CurrentThread.CurrentCulture = dc
+            System.Threading.Thread.CurrentThread.CurrentCulture = OldCult
         End Try
 
     End Sub
@@ -370,7 +368,6 @@ Partial Public Class Form1
     End Sub
 
     Private Sub mnuHowtoUseShort_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHowtoUseShort.Click
-        Dim newProcess As New System.Diagnostics.Process
         FileName = DBNameP & "school_lunch_management_system.chm"
         ' Backslashes in the path are turned into forward slashes before the help file is opened
         ' with its associated program.

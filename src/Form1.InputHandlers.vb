@@ -647,7 +647,7 @@ Partial Public Class Form1
         Dim TotalNutAmount As Double
         Dim TotalFoodWeight As Double
         Dim CodeInRecipe As Integer
-        Dim StrFlag As String
+        Dim strSQL As String
         Dim NutCode As String
         Dim ProjectS As String
         Dim StrAmount As String
@@ -672,9 +672,9 @@ Partial Public Class Form1
         For i As Integer = 0 To ChooseNutName.GetUpperBound(0)
             NutSumChoose.Add(0)
         Next
-        StrFlag = "select recipe_code,person,project from recipe where recipe_name = ?"
+        strSQL = "select recipe_code,person,project from recipe where recipe_name = ?"
 
-        cmda = New OleDb.OleDbCommand(StrFlag, MyConn)
+        cmda = New OleDb.OleDbCommand(strSQL, MyConn)
         cmda.Parameters.Add(New OleDbParameter("RecipeName", Formula1))
         dr = cmda.ExecuteReader
 
@@ -690,9 +690,9 @@ Partial Public Class Form1
         ' example, amount_gm 250 with 4 persons gives 250 * 4 / 4 = 250 g.
         TotalFoodWeight = PersonS
 
-        StrFlag = "select amount_gm,code,amount_oth,unit_oth,thai_name from recipe_composition where recipe_code=?"
+        strSQL = "select amount_gm,code,amount_oth,unit_oth,thai_name from recipe_composition where recipe_code=?"
 
-        cmda = New OleDb.OleDbCommand(StrFlag, MyConn)
+        cmda = New OleDb.OleDbCommand(strSQL, MyConn)
         cmda.Parameters.Add(New OleDbParameter("Code", CodeInRecipe))
 
         dr = cmda.ExecuteReader
@@ -793,7 +793,7 @@ Partial Public Class Form1
         NutNumCode = New ArrayList
         NutSumChoose = New ArrayList
         NutNameChoose = New ArrayList
-        Dim StrFlag As String
+        Dim strSQL As String
         Dim NutCode As String
         Dim ProjectS As String
         Dim StrAmount As String
@@ -813,8 +813,8 @@ Partial Public Class Form1
         For i As Integer = 0 To ChooseNutName.GetUpperBound(0)
             NutSumChoose.Add(0)
         Next
-        StrFlag = "select recipe_code,person,project from recipe where recipe_name = ?"
-        cmdR = New OleDb.OleDbCommand(StrFlag, MyConnR)
+        strSQL = "select recipe_code,person,project from recipe where recipe_name = ?"
+        cmdR = New OleDb.OleDbCommand(strSQL, MyConnR)
         cmdR.Parameters.Add(New OleDbParameter("RecipeName", Formula1))
         drR = cmdR.ExecuteReader
 
@@ -827,8 +827,8 @@ Partial Public Class Form1
         drR.Close()
         TotalFoodWeight = PersonS
 
-        StrFlag = "select amount_gm,code,amount_oth,unit_oth,thai_name from recipe_composition where recipe_code=?"
-        cmdR = New OleDb.OleDbCommand(StrFlag, MyConnR)
+        strSQL = "select amount_gm,code,amount_oth,unit_oth,thai_name from recipe_composition where recipe_code=?"
+        cmdR = New OleDb.OleDbCommand(strSQL, MyConnR)
         cmdR.Parameters.Add(New OleDbParameter("Code", CodeInRecipe))
         drR = cmdR.ExecuteReader
         TotalNutrient = 0

@@ -6,14 +6,14 @@ Partial Public Class Form1
     Private Sub DisplayMeanNutrient(ByVal StartDate As String, _
                                     ByVal EndDate As String, _
                                     ByVal TotalDays As Double)
-        Dim Sumv, MeanPerDay, RDAValue, DailyDose As Double
+        Dim MeanAmount, PercentRDA As Double
         Dim myCmd As OleDbCommand
         Dim myRead As OleDbDataReader
         Dim sSqlCmd As String
         Dim sTable() As String, TableHead() As String
         Dim ColHead() As String
         Dim datarow As DataRow
-        Dim selRecipeCodeAL As New ArrayList, ucode, RDA, TotalPerDay As New ArrayList
+        Dim selRecipeCodeAL As New ArrayList, recipeNutrients, NutrientSums, RDAValues As New ArrayList
         Dim ToShowSum As String
         Dim DBcon As OleDb.OleDbConnection
         Dim mydset As DataSet
@@ -73,41 +73,39 @@ Partial Public Class Form1
         For ii = 0 To selNutri.GetUpperBound(0)
             ' The sums hold 14 slots, so CalNutrientPerPerson must return at most 14 values, in
             ' TableHead order.
-            RDA.Add(0)
+            NutrientSums.Add(0)
         Next
-        MeanPerDay = 0
-        RDAValue = 0
-        DailyDose = 0
+        PercentRDA = 0
         For v = 0 To selRecipeCodeAL.Count - 1
             'using loop to sum the nutrients of all recipes
-            ucode.Clear()
+            recipeNutrients.Clear()
             ' Recipes are looked up by code here, then passed on by name.
-            ucode = CalNutrientPerPerson(GetRecipeName(selRecipeCodeAL.Item(v)))
-            For NCol = 0 To ucode.Count - 1
-                RDA(NCol) += ucode(NCol)
+            recipeNutrients = CalNutrientPerPerson(GetRecipeName(selRecipeCodeAL.Item(v)))
+            For NCol = 0 To recipeNutrients.Count - 1
+                NutrientSums(NCol) += recipeNutrients(NCol)
             Next
         Next
-        TotalPerDay = GetFoodRDA()
+        RDAValues = GetFoodRDA()
         ' Row jj takes TableHead(jj), so GetFoodRDA must return no more than 14 values, in the
         ' same order as the recipe totals.
-        For jj = 0 To TotalPerDay.Count - 1
-            Sumv = (RDA(jj) / TotalDays)
+        For jj = 0 To RDAValues.Count - 1
+            MeanAmount = (NutrientSums(jj) / TotalDays)
             ' The percentage is (mean per day / recommended value) * 40. A 42000 sum over 7 days
             ' against 2000 gives 6000 / 2000 * 40 = 120. A zero recommended value gives Infinity
             ' or NaN here rather than an exception, and the check below only blanks the summary.
-            MeanPerDay = (((RDA(jj) / TotalDays) / TotalPerDay(jj)) * 40)
-            If TotalPerDay(jj) > 0 Then
+            PercentRDA = (((NutrientSums(jj) / TotalDays) / RDAValues(jj)) * 40)
+            If RDAValues(jj) > 0 Then
                 ' Negative values also get "x". Values from 35 up to 45 get "/", and 45 and above
                 ' gets "o" only for the listed positions.
-                If MeanPerDay >= 0 And MeanPerDay < 35 Then
+                If PercentRDA >= 0 And PercentRDA < 35 Then
                     ToShowSum = "x"
-                ElseIf MeanPerDay < 0 Then
+                ElseIf PercentRDA < 0 Then
                     ToShowSum = "x"
-                ElseIf MeanPerDay >= 35 And MeanPerDay < 45 Then
+                ElseIf PercentRDA >= 35 And PercentRDA < 45 Then
                     ToShowSum = "/"
-                ElseIf MeanPerDay >= 45 Then
+                ElseIf PercentRDA >= 45 Then
                     Select Case jj
-                        Case 0, 1, 2, 3, 12 'Cal,Prot,Fat,Carb,Na 'NOTE:jj value should refer to the AL array and not TotalPerDay array ..Shoud make another array for target  
+                        Case 0, 1, 2, 3, 12 'Cal,Prot,Fat,Carb,Na 'NOTE:jj value should refer to the AL array and not RDAValues array ..Shoud make another array for target  
                             ToShowSum = "o"
                         Case Else
                             ToShowSum = "/"
@@ -125,9 +123,9 @@ Partial Public Class Form1
             datarow.Item("ชื่อสารอาหาร") = TableHead(jj)
             ' "#,###.##" has no required digits, so 0 shows as an empty cell and 0.5 shows as
             ' ".5".
-            datarow.Item("ปริมาณที่ได้รับ") = Sumv.ToString("#,###.##")
+            datarow.Item("ปริมาณที่ได้รับ") = MeanAmount.ToString("#,###.##")
             ' "#,###.00" shows 0 as ".00".
-            datarow.Item("%RDA") = MeanPerDay.ToString("#,###.00")
+            datarow.Item("%RDA") = PercentRDA.ToString("#,###.00")
             datarow.Item("สรุป") = ToShowSum
             mydset.Tables("excelTable").Rows.Add(datarow)
         Next

@@ -13,7 +13,7 @@ Partial Public Class Form1
         Dim OleDbConn As OleDbConnection
         Dim OleDbCmd As OleDbCommand
         Dim ds, dsSum As DataSet
-        Dim sql, ssum As String
+        Dim sql, rating As String
         ' Fixes the column order. The lists from CalNutrientPerPerson and GetFoodRDA are read in
         ' this same order and need one entry per nutrient, because every row reads one value per
         ' name here.
@@ -21,7 +21,7 @@ Partial Public Class Form1
         ' Only its length is used in this method: it sizes alSUmRDA and alSum2, so it must stay as
         ' long as arrNutrients.
         Dim aiNutrients() As Integer = {0, 1, 2, 3, 17, 21, 14, 23, 22, 6, 9, 20, 4, 12}
-        Dim sum1 As String
+        Dim recipeName As String
         Dim dr, drper, drsum, drsumg, drsum1 As DataRow
 
         OleDbConn = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; JET OLEDB:Database password=YOUR_DB_PASSWORD;Data Source=" & DBNameA)
@@ -45,7 +45,7 @@ Partial Public Class Form1
         valueFormula = 0
         valueSum2 = 0
         valueSum1 = 0
-        sum1 = ""
+        recipeName = ""
         ' aAllListWeek holds dates newest first, so walking it backwards lays the days out oldest
         ' first.
         For kk = aAllListWeek.Count - 1 To 0 Step -1
@@ -84,12 +84,12 @@ Partial Public Class Form1
                 alSum2.Add(0)
             Next
             For ii = 0 To alRecipes.Count - 1
-                sum1 = GetRecipeName(alRecipes(ii))
-                alData = CalNutrientPerPerson(sum1)
+                recipeName = GetRecipeName(alRecipes(ii))
+                alData = CalNutrientPerPerson(recipeName)
                 alFormula.Clear()
                 alSum.Clear()
-                alFormula.Add(sum1)
-                alSum.Add(sum1)
+                alFormula.Add(recipeName)
+                alSum.Add(recipeName)
                 'Insert Values of Nutrients to DataSet according to RDA
                 For jj = 0 To alData.Count - 1
                     ' alSUmRDA runs across every day for the period figures, while alSum2 is reset
@@ -146,25 +146,25 @@ Partial Public Class Form1
                     ' 45, only indices 0 to 3 and 12 of arrNutrients get "o", and the rest stay
                     ' "/". For example, 42 gives "/".
                     If (valueRDA >= 0 And valueRDA < 35) Then
-                        ssum = "x"
+                        rating = "x"
                     ElseIf ((valueRDA < 0)) Then
-                        ssum = "x"
+                        rating = "x"
                     ElseIf (valueRDA >= 35 And valueRDA < 45) Then
-                        ssum = "/"
+                        rating = "/"
                     ElseIf (valueRDA >= 45) Then
                         Select Case jj
                             Case 0, 1, 2, 3, 12
-                                ssum = "o"
+                                rating = "o"
                             Case Else
-                                ssum = "/"
+                                rating = "/"
                         End Select
                     Else
-                        ssum = "ผิดพลาด"
+                        rating = "ผิดพลาด"
                     End If
                 Else
-                    ssum = ""
+                    rating = ""
                 End If
-                alSum1.Add(ssum)
+                alSum1.Add(rating)
             Next
             ' In ds a day ends with its total, the rating row and a blank separator; dsSum gets
             ' only the total and a blank row.
@@ -264,25 +264,25 @@ Partial Public Class Form1
             alFormula.Add(valueRDA)
             If alRDA(jj) > 0 Then
                 If (valueRDA >= 0 And valueRDA < 35) Then
-                    ssum = "x"
+                    rating = "x"
                 ElseIf ((valueRDA < 0)) Then
-                    ssum = "x"
+                    rating = "x"
                 ElseIf (valueRDA >= 35 And valueRDA < 45) Then
-                    ssum = "/"
+                    rating = "/"
                 ElseIf (valueRDA >= 45) Then
                     Select Case jj
                         Case 0, 1, 2, 3, 12
-                            ssum = "o"
+                            rating = "o"
                         Case Else
-                            ssum = "/"
+                            rating = "/"
                     End Select
                 Else
-                    ssum = "ผิดพลาด"
+                    rating = "ผิดพลาด"
                 End If
             Else
-                ssum = ""
+                rating = ""
             End If
-            alSum1.Add(ssum)
+            alSum1.Add(rating)
         Next
         'add result to sum table
         drsumg = ds.Tables("excelTable").NewRow

@@ -142,7 +142,7 @@ Partial Public Class Form1
                 TotalPrice = TotalPrice + PurchaseAmount(2)
                 ' The third GetBuyRatio value is added to TotalPrice and shown as "price/unit"
                 ' together with the second value.
-                UnitType2 = CStr(CDbl(PurchaseAmount(2)).ToString("#,###,###.##") & "/" & PurchaseAmount(1))
+                UnitType2 = CDbl(PurchaseAmount(2)).ToString("#,###,###.##") & "/" & PurchaseAmount(1)
 
                 Rowexcel = dt.Tables("excelTable").NewRow()
                 Rowexcel.Item("ชื่อวัตถุดิบ") = dr(4)
@@ -353,8 +353,8 @@ Partial Public Class Form1
                 word = line(0).Trim
                 RowNutrient = dt.Tables("excelTable").NewRow()
                 RowNutrient.Item("ชื่อวัตถุดิบ") = word
-                RowNutrient.Item("ปริมาณที่ใช้กิน") = CStr(line(1))
-                RowNutrient.Item("หน่วยนับทั่วไป") = CStr(line(2))
+                RowNutrient.Item("ปริมาณที่ใช้กิน") = line(1)
+                RowNutrient.Item("หน่วยนับทั่วไป") = line(2)
                 RowNutrient.Item("น้ำหนักที่กินเป็นกรัม") = ""
                 dt.Tables("excelTable").Rows.Add(RowNutrient)
             Next j

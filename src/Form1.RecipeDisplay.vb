@@ -23,7 +23,7 @@ Partial Public Class Form1
 
         ' OLE DB matches "?" placeholders by position, not by name, so this single parameter binds
         ' to recipe_code. lblPRecord must already hold the current recipe's code.
-        myCommand.Parameters.Add(New OleDb.OleDbParameter("RecipeCode", CType(lblPRecord.Text, Object)))
+        myCommand.Parameters.Add(New OleDb.OleDbParameter("RecipeCode", lblPRecord.Text))
 
         dr = myCommand.ExecuteReader()
 
@@ -262,7 +262,7 @@ Partial Public Class Form1
 
         MyConn.Open()
 
-        Dim intx As Integer
+        Dim recipeType As Integer
         Dim SQLstr As String
         ' "First" means the minimum recipe_code. The ordering follows that column's type, not the
         ' order of entry.
@@ -270,7 +270,7 @@ Partial Public Class Form1
         cmda = New OleDb.OleDbCommand(SQLstr, MyConn)
 
         dr = cmda.ExecuteReader()
-        intx = 0
+        recipeType = 0
         ' If several rows share the minimum code, each overwrites the fields and the last one read
         ' wins. With an empty table no row is read, so the header fields keep their previous
         ' values.
@@ -281,18 +281,18 @@ Partial Public Class Form1
             txtFSource.Text = dr(3).ToString
             ' A NULL recipe_type becomes 0, which clears the food type below. Under Option Strict
             ' Off the stored value is converted implicitly to Integer.
-            intx = IIf(dr.Item(4) Is DBNull.Value, 0, dr.Item(4))
+            recipeType = IIf(dr.Item(4) Is DBNull.Value, 0, dr.Item(4))
         Loop
         dr.Close()
 
         MyConn.Close()
 
-        If intx = 0 Then
+        If recipeType = 0 Then
             cmbFoodTypeE.Text = ""
         Else
             ' Codes 1 to 4 map to the four fixed food-type labels. Any other nonzero code leaves
             ' cmbFoodTypeE showing its previous text.
-            Select Case intx
+            Select Case recipeType
                 Case 1
                     cmbFoodTypeE.Text = "อาหารคาว"
                 Case 2
@@ -319,7 +319,7 @@ Partial Public Class Form1
 
         MyConn.Open()
 
-        Dim intx As Integer
+        Dim recipeType As Integer
         Dim SQLstr As String
         ' "Last" means the maximum recipe_code under the column's own ordering. If several rows
         ' share that code, the last one read fills the fields.
@@ -328,24 +328,24 @@ Partial Public Class Form1
 
         dr = cmda.ExecuteReader()
 
-        intx = 0
+        recipeType = 0
         Do While (dr.Read())
             txtFormula1.Text = dr(0).ToString
             lblPRecord.Text = dr(1).ToString
             TxtNPerson.Text = dr(2).ToString
             txtFSource.Text = dr(3).ToString
-            intx = IIf(dr.Item(4) Is DBNull.Value, 0, dr.Item(4))
+            recipeType = IIf(dr.Item(4) Is DBNull.Value, 0, dr.Item(4))
         Loop
         dr.Close()
 
         MyConn.Close()
 
-        If intx = 0 Then
+        If recipeType = 0 Then
             cmbFoodTypeE.Text = ""
         Else
             ' Uses the same 1 to 4 mapping as btnFirst_Click. Keep both lists identical, or the
             ' two buttons will show different labels for the same code.
-            Select Case intx
+            Select Case recipeType
                 Case 1
                     cmbFoodTypeE.Text = "อาหารคาว"
                 Case 2

@@ -311,8 +311,8 @@ Partial Public Class Form1
         '''''''''''''''''''''''' insert recipe '''''''''''''''''
         MyConn = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; JET OLEDB:Database password=YOUR_DB_PASSWORD;Data Source=" & DBNameA)
         MyConn.Open()
-        Dim strCode As String = "select recipe_code from recipe where recipe_name=?"
-        cmda = New OleDbCommand(strCode, MyConn)
+        Dim strSQL As String = "select recipe_code from recipe where recipe_name=?"
+        cmda = New OleDbCommand(strSQL, MyConn)
         cmda.Parameters.Add(New OleDbParameter("RecipeName", txtFormula1.Text.Trim))
         dr = cmda.ExecuteReader
         Dim intRecord As Integer = 0
@@ -329,8 +329,8 @@ Partial Public Class Form1
             MyConn.Close()
             Exit Sub
         End If
-        strCode = "select max(recipe_code) from recipe"
-        cmda = New OleDbCommand(strCode, MyConn)
+        strSQL = "select max(recipe_code) from recipe"
+        cmda = New OleDbCommand(strSQL, MyConn)
         dr = cmda.ExecuteReader
         Dim intMaxCode As Integer = 0
         If dr.Read AndAlso dr(0) IsNot DBNull.Value Then
@@ -357,8 +357,8 @@ Partial Public Class Form1
         End If
         ' insert to recipe table; the recipe and its rows are kept together or not at all
         Dim tran As OleDbTransaction = MyConn.BeginTransaction()
-        strCode = "INSERT INTO recipe (person,recipe_name,recipe_code,project,recipe_type) values(?,?,?,?,?)"
-        cmda = New OleDbCommand(strCode, MyConn, tran)
+        strSQL = "INSERT INTO recipe (person,recipe_name,recipe_code,project,recipe_type) values(?,?,?,?,?)"
+        cmda = New OleDbCommand(strSQL, MyConn, tran)
         cmda.Parameters.Add(New OleDbParameter("Person", TxtNPerson.Text))
         cmda.Parameters.Add(New OleDbParameter("RecipeName", txtFormula1.Text.Trim))
         cmda.Parameters.Add(New OleDbParameter("RecipeCode", intMaxCode))
@@ -581,14 +581,13 @@ Partial Public Class Form1
                     Exit Sub
                 End Try
                 If strUO(intState).Trim <> "" Then
-                    Dim dblU As String = strOUnit(intState)
                     Try
                         ' This conversion only checks that the quantity is numeric. The original
                         ' text in strUO, not dblOAmount, is what goes into amount_oth.
                         dblOAmount = strUO(intState)
                     Catch ex As Exception
                         dblOAmount = 0
-                        MessageBox.Show("จำนวนซื้อ " & strUO(intState) & " " & dblU & " มีตัวอักษรที่ไม่ใช่ตัวเลขอยู่ กรุณาแก้ไขด้วยครับ" & vbCrLf & "โดยเลือกตัวเลขที่มีค่ามากที่สุดมาใช้")
+                        MessageBox.Show("จำนวนซื้อ " & strUO(intState) & " " & strOUnit(intState) & " มีตัวอักษรที่ไม่ใช่ตัวเลขอยู่ กรุณาแก้ไขด้วยครับ" & vbCrLf & "โดยเลือกตัวเลขที่มีค่ามากที่สุดมาใช้")
                         ' The recipe row and any earlier ingredient rows are taken back.
                         tran.Rollback()
                         MyConn.Close()
@@ -596,8 +595,8 @@ Partial Public Class Form1
                     End Try
 
                 End If
-                strCode = "INSERT INTO recipe_composition (recipe_code,code,thai_name,amount_oth,unit_oth,amount_gm) values(?,?,?,?,?,?)"
-                cmda = New OleDbCommand(strCode, MyConn, tran)
+                strSQL = "INSERT INTO recipe_composition (recipe_code,code,thai_name,amount_oth,unit_oth,amount_gm) values(?,?,?,?,?,?)"
+                cmda = New OleDbCommand(strSQL, MyConn, tran)
                 cmda.Parameters.Add(New OleDbParameter("Code", intMaxCode))
                 cmda.Parameters.Add(New OleDbParameter("FoodCode", strFoodCode(intState)))
                 cmda.Parameters.Add(New OleDbParameter("FoodName", strFoodName(intState)))

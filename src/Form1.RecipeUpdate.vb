@@ -276,13 +276,11 @@ Partial Public Class Form1
                 ' This only checks that the purchase amount parses as a number. The text in aUO,
                 ' not netFixedAmount, is what gets stored in amount_oth.
                 If aUO(tempI).Trim <> "" Then
-                    Dim txt As String
-                    txt = aOU(tempI)
                     Try
                         netFixedAmount = CDbl(aUO(tempI))
                     Catch ex As Exception
                         netFixedAmount = 0
-                        MessageBox.Show("จำนวนซื้อ " & aUO(tempI) & " " & txt & " มีตัวอักษรที่ไม่ใช่ตัวเลขอยู่ กรุณาแก้ไขด้วยครับ" & vbCrLf & "โดยเลือกตัวเลขที่มีค่ามากที่สุดมาใช้")
+                        MessageBox.Show("จำนวนซื้อ " & aUO(tempI) & " " & aOU(tempI) & " มีตัวอักษรที่ไม่ใช่ตัวเลขอยู่ กรุณาแก้ไขด้วยครับ" & vbCrLf & "โดยเลือกตัวเลขที่มีค่ามากที่สุดมาใช้")
                         tran.Rollback()
                         MyConn.Close()
                         Exit Sub

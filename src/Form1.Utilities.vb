@@ -11,8 +11,7 @@ Partial Public Class Form1
         Dim row As DataRow
         Dim i As Integer
 
-        Dim tbl As New DataTable
-        tbl = dt
+        Dim tbl As DataTable = dt
         OldCult = System.Threading.Thread.CurrentThread.CurrentCulture
         ' Excel is driven under en-US culture, and the caller's culture is put back only at the
         ' last line of the method.
@@ -93,8 +92,7 @@ Partial Public Class Form1
         Dim row As DataRow
         Dim i As Integer
 
-        Dim tbl As New DataTable
-        tbl = dt
+        Dim tbl As DataTable = dt
         OldCult = System.Threading.Thread.CurrentThread.CurrentCulture
         System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("en-US")
         Dim objExcel As Object = CreateObject("Excel.Application")
@@ -297,7 +295,7 @@ Partial Public Class Form1
     Public Function AddZero(ByVal data As String) As String
         'พิมพ์ 9 ให้เป็น '09
         data = Trim(data)
-        Dim LenDate As Integer = CInt(data.Length)
+        Dim LenDate As Integer = data.Length
 
 
         If LenDate = 1 Then

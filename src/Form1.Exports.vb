@@ -504,20 +504,20 @@ Partial Public Class Form1
     ''' nutrient column n + 1.
     ''' </summary>
     Public Function GetFoodRDA() As ArrayList
-        Dim aFoodMark As New ArrayList
-        Dim sqlFoodMark As String
+        Dim aFoodRDA As New ArrayList
+        Dim sqlFoodRDA As String
         MyConn = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; JET OLEDB:Database password=YOUR_DB_PASSWORD;Data Source=" & DBNameA)
         MyConn.Open()
-        sqlFoodMark = "select nmark from food_RDA"
-        cmda = New OleDbCommand(sqlFoodMark, MyConn)
+        sqlFoodRDA = "select nmark from food_RDA"
+        cmda = New OleDbCommand(sqlFoodRDA, MyConn)
         dr = cmda.ExecuteReader()
-        aFoodMark.Clear()
+        aFoodRDA.Clear()
         Do While dr.Read()
-            aFoodMark.Add(dr(0))
+            aFoodRDA.Add(dr(0))
         Loop
         dr.Close()
         MyConn.Close()
-        Return aFoodMark
+        Return aFoodRDA
     End Function
 
     Private Sub btnWkSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnWkSave.Click

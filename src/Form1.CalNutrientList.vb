@@ -500,7 +500,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub txtSelect_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSelect.KeyPress
-        If Asc(e.KeyChar) = 13 Then StartSearch(0)
+        If Asc(e.KeyChar) = Keys.Enter Then StartSearch(0)
     End Sub
 
     ''' <summary>
@@ -531,6 +531,6 @@ Partial Public Class Form1
     End Function
 
     Private Sub txtPAmount_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtPAmount.KeyPress
-        If Asc(e.KeyChar) = 13 Then CalNutrient()
+        If Asc(e.KeyChar) = Keys.Enter Then CalNutrient()
     End Sub
 End Class

@@ -11,7 +11,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub txtU17_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtU17.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtU18.Focus()
         End If
 
@@ -19,7 +19,7 @@ Partial Public Class Form1
 
     Private Sub txtU18_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtU18.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtU19.Focus()
         End If
 
@@ -27,7 +27,7 @@ Partial Public Class Form1
 
     Private Sub txtU19_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtU19.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtU20.Focus()
         End If
 
@@ -35,7 +35,7 @@ Partial Public Class Form1
 
     Private Sub txtU20_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtU20.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtU21.Focus()
         End If
 
@@ -43,7 +43,7 @@ Partial Public Class Form1
 
     Private Sub txtU21_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtU21.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtU22.Focus()
         End If
 
@@ -51,7 +51,7 @@ Partial Public Class Form1
 
     Private Sub txtU22_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtU22.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtU23.Focus()
         End If
 
@@ -59,7 +59,7 @@ Partial Public Class Form1
 
     Private Sub txtU23_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtU23.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtU24.Focus()
         End If
 
@@ -67,7 +67,7 @@ Partial Public Class Form1
 
     Private Sub txtU24_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtU24.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtU25.Focus()
         End If
 
@@ -75,7 +75,7 @@ Partial Public Class Form1
 
     Private Sub txtU25_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtU25.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtU26.Focus()
         End If
 
@@ -83,7 +83,7 @@ Partial Public Class Form1
 
     Private Sub txtU26_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtU26.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtU27.Focus()
         End If
 
@@ -91,7 +91,7 @@ Partial Public Class Form1
 
     Private Sub txtU27_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtU27.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtU28.Focus()
         End If
 
@@ -99,7 +99,7 @@ Partial Public Class Form1
 
     Private Sub txtU28_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtU28.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtU29.Focus()
         End If
 
@@ -107,7 +107,7 @@ Partial Public Class Form1
 
     Private Sub txtU29_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtU29.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtU30.Focus()
         End If
 
@@ -118,7 +118,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub txtamntO1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtamntO1.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtamntO2.Focus()
         End If
 
@@ -126,7 +126,7 @@ Partial Public Class Form1
 
     Private Sub txtamntO2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtamntO2.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtamntO3.Focus()
         End If
 
@@ -134,7 +134,7 @@ Partial Public Class Form1
 
     Private Sub txtamntO3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtamntO3.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtamntO4.Focus()
         End If
 
@@ -142,7 +142,7 @@ Partial Public Class Form1
 
     Private Sub txtamntO4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtamntO4.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtamntO5.Focus()
         End If
 
@@ -150,7 +150,7 @@ Partial Public Class Form1
 
     Private Sub txtamntO5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtamntO5.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtamntO6.Focus()
         End If
 
@@ -158,7 +158,7 @@ Partial Public Class Form1
 
     Private Sub txtamntO6_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtamntO6.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtamntO7.Focus()
         End If
 
@@ -166,7 +166,7 @@ Partial Public Class Form1
 
     Private Sub txtamntO7_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtamntO7.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtamntO8.Focus()
         End If
 
@@ -174,7 +174,7 @@ Partial Public Class Form1
 
     Private Sub txtamntO8_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtamntO8.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtamntO9.Focus()
         End If
 
@@ -182,7 +182,7 @@ Partial Public Class Form1
 
     Private Sub txtamntO9_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtamntO9.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtamntO10.Focus()
         End If
 
@@ -190,7 +190,7 @@ Partial Public Class Form1
 
     Private Sub txtamntO10_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtamntO10.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtamntO11.Focus()
         End If
 
@@ -198,7 +198,7 @@ Partial Public Class Form1
 
     Private Sub txtamntO11_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtamntO11.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtamntO12.Focus()
         End If
 
@@ -206,7 +206,7 @@ Partial Public Class Form1
 
     Private Sub txtamntO12_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtamntO12.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtamntO13.Focus()
         End If
 
@@ -214,7 +214,7 @@ Partial Public Class Form1
 
     Private Sub txtamntO13_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtamntO13.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtamntO14.Focus()
         End If
 
@@ -222,7 +222,7 @@ Partial Public Class Form1
 
     Private Sub txtamntO14_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtamntO14.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtamntO15.Focus()
         End If
 
@@ -230,7 +230,7 @@ Partial Public Class Form1
 
     Private Sub txtamntO15_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtamntO15.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtamntO16.Focus()
         End If
 
@@ -238,7 +238,7 @@ Partial Public Class Form1
 
     Private Sub txtamntO16_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtamntO16.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtamntO17.Focus()
         End If
 
@@ -246,7 +246,7 @@ Partial Public Class Form1
 
     Private Sub txtamntO17_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtamntO17.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtamntO18.Focus()
         End If
 
@@ -254,7 +254,7 @@ Partial Public Class Form1
 
     Private Sub txtamntO18_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtamntO18.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtamntO19.Focus()
         End If
 
@@ -262,7 +262,7 @@ Partial Public Class Form1
 
     Private Sub txtamntO19_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtamntO19.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtamntO20.Focus()
         End If
 
@@ -270,7 +270,7 @@ Partial Public Class Form1
 
     Private Sub txtamntO20_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtamntO20.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtamntO21.Focus()
         End If
 
@@ -278,7 +278,7 @@ Partial Public Class Form1
 
     Private Sub txtamntO21_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtamntO21.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtamntO22.Focus()
         End If
 
@@ -286,7 +286,7 @@ Partial Public Class Form1
 
     Private Sub txtamntO22_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtamntO22.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtamntO23.Focus()
         End If
 
@@ -294,7 +294,7 @@ Partial Public Class Form1
 
     Private Sub txtamntO23_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtamntO23.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtamntO24.Focus()
         End If
 
@@ -302,7 +302,7 @@ Partial Public Class Form1
 
     Private Sub txtamntO24_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtamntO24.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtamntO25.Focus()
         End If
 
@@ -310,7 +310,7 @@ Partial Public Class Form1
 
     Private Sub txtamntO25_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtamntO25.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtamntO26.Focus()
         End If
 
@@ -318,7 +318,7 @@ Partial Public Class Form1
 
     Private Sub txtamntO26_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtamntO26.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtamntO27.Focus()
         End If
 
@@ -326,7 +326,7 @@ Partial Public Class Form1
 
     Private Sub txtamntO27_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtamntO27.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtamntO28.Focus()
         End If
 
@@ -334,7 +334,7 @@ Partial Public Class Form1
 
     Private Sub txtamntO28_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtamntO28.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtamntO29.Focus()
         End If
 
@@ -342,7 +342,7 @@ Partial Public Class Form1
 
     Private Sub txtamntO29_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtamntO29.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtamntO30.Focus()
         End If
 
@@ -353,7 +353,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub txtUO1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUO1.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtUO2.Focus()
         End If
 
@@ -361,7 +361,7 @@ Partial Public Class Form1
 
     Private Sub txtUO2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUO2.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtUO3.Focus()
         End If
 
@@ -369,7 +369,7 @@ Partial Public Class Form1
 
     Private Sub txtUO3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUO3.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtUO4.Focus()
         End If
 
@@ -377,7 +377,7 @@ Partial Public Class Form1
 
     Private Sub txtUO4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUO4.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtUO5.Focus()
         End If
 
@@ -385,7 +385,7 @@ Partial Public Class Form1
 
     Private Sub txtUO5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUO5.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtUO6.Focus()
         End If
 
@@ -393,7 +393,7 @@ Partial Public Class Form1
 
     Private Sub txtUO6_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUO6.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtUO7.Focus()
         End If
 
@@ -401,7 +401,7 @@ Partial Public Class Form1
 
     Private Sub txtUO7_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUO7.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtUO8.Focus()
         End If
 
@@ -409,7 +409,7 @@ Partial Public Class Form1
 
     Private Sub txtUO8_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUO8.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtUO9.Focus()
         End If
 
@@ -417,7 +417,7 @@ Partial Public Class Form1
 
     Private Sub txtUO9_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUO9.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtUO10.Focus()
         End If
 
@@ -425,7 +425,7 @@ Partial Public Class Form1
 
     Private Sub txtUO10_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUO10.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtUO11.Focus()
         End If
 
@@ -433,7 +433,7 @@ Partial Public Class Form1
 
     Private Sub txtUO11_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUO11.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtUO12.Focus()
         End If
 
@@ -441,7 +441,7 @@ Partial Public Class Form1
 
     Private Sub txtUO12_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUO12.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtUO13.Focus()
         End If
 
@@ -449,7 +449,7 @@ Partial Public Class Form1
 
     Private Sub txtUO13_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUO13.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtUO14.Focus()
         End If
 
@@ -457,7 +457,7 @@ Partial Public Class Form1
 
     Private Sub txtUO14_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUO14.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtUO15.Focus()
         End If
 
@@ -465,7 +465,7 @@ Partial Public Class Form1
 
     Private Sub txtUO15_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUO15.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtUO16.Focus()
         End If
 
@@ -473,7 +473,7 @@ Partial Public Class Form1
 
     Private Sub txtUO16_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUO16.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtUO17.Focus()
         End If
 
@@ -481,7 +481,7 @@ Partial Public Class Form1
 
     Private Sub txtUO17_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUO17.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtUO18.Focus()
         End If
 
@@ -489,7 +489,7 @@ Partial Public Class Form1
 
     Private Sub txtUO18_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUO18.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtUO19.Focus()
         End If
 
@@ -497,7 +497,7 @@ Partial Public Class Form1
 
     Private Sub txtUO19_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUO19.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtUO20.Focus()
         End If
 
@@ -505,7 +505,7 @@ Partial Public Class Form1
 
     Private Sub txtUO20_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUO20.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtUO21.Focus()
         End If
 
@@ -513,7 +513,7 @@ Partial Public Class Form1
 
     Private Sub txtUO21_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUO21.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtUO22.Focus()
         End If
 
@@ -521,7 +521,7 @@ Partial Public Class Form1
 
     Private Sub txtUO22_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUO22.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtUO23.Focus()
         End If
 
@@ -529,7 +529,7 @@ Partial Public Class Form1
 
     Private Sub txtUO23_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUO23.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtUO24.Focus()
         End If
 
@@ -537,7 +537,7 @@ Partial Public Class Form1
 
     Private Sub txtUO24_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUO24.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtUO25.Focus()
         End If
 
@@ -545,7 +545,7 @@ Partial Public Class Form1
 
     Private Sub txtUO25_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUO25.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtUO26.Focus()
         End If
 
@@ -553,7 +553,7 @@ Partial Public Class Form1
 
     Private Sub txtUO26_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUO26.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtUO27.Focus()
         End If
 
@@ -561,7 +561,7 @@ Partial Public Class Form1
 
     Private Sub txtUO27_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUO27.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtUO28.Focus()
         End If
 
@@ -569,7 +569,7 @@ Partial Public Class Form1
 
     Private Sub txtUO28_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUO28.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtUO29.Focus()
         End If
 
@@ -577,7 +577,7 @@ Partial Public Class Form1
 
     Private Sub txtUO29_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtUO29.KeyPress
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             Me.txtUO30.Focus()
         End If
 
